@@ -375,6 +375,21 @@ err_handler:
 		c.BackColor = Color.Transparent
 	End Sub
 
+	Private Sub Test_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Marker0.MouseDown, Marker1.MouseDown, Marker9.MouseDown, Marker8.MouseDown, Marker7.MouseDown, Marker6.MouseDown, Marker5.MouseDown, Marker4.MouseDown, Marker3.MouseDown, Marker2.MouseDown
+		' The left button starts a drag once the pointer leaves a drag box around this point; the
+		' right button on a placed test offers to put it back in the pool.
+		If e.Button = MouseButtons.Left Then
+			dragControl = sender
+			Dim dragSize As Size = SystemInformation.DragSize
+			dragBoxFromMouseDown = New Rectangle(New Point(e.X - dragSize.Width \ 2, e.Y - dragSize.Height \ 2), dragSize)
+		ElseIf e.Button = MouseButtons.Right AndAlso Not sender.Parent Is PanelTests AndAlso Not sender.Name.StartsWith("Marker") Then
+			Dim menu As New ContextMenuStrip
+			menu.Items.Add(My.Resources.remove & " '" & sender.Text & "'").Tag = sender
+			AddHandler menu.ItemClicked, AddressOf MenuTestDelete_ItemClicked
+			menu.Show(sender, e.Location)
+		End If
+	End Sub
+
 	Private Sub MenuTestDelete_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
 		PanelTestsAdd(e.ClickedItem.Tag)
 	End Sub

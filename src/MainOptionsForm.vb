@@ -1,0 +1,2 @@
+Public Class MainOptionsForm
+End Class
