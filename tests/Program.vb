@@ -23,4 +23,31 @@ Module Program
         Return New System.Data.SqlServerCe.SqlCeCommand(sql, MyProject.Forms.MainForm.conn).ExecuteScalar
     End Function
 
+    ''' <summary>Adds a test (Form Nothing for a group header) at a position, then reloads the main window.</summary>
+    Sub AddTest(ByVal num As Integer, ByVal position As Integer, ByVal name As String, ByVal form As Object, Optional ByVal units As String = Nothing, Optional ByVal low As Object = Nothing, Optional ByVal high As Object = Nothing)
+        Dim cmd As New System.Data.SqlServerCe.SqlCeCommand("INSERT INTO Prop (Num, Position, English, Language, Form, Units, Low, High) VALUES (@Num, @Position, @Name, @Name, @Form, @Units, @Low, @High)", MyProject.Forms.MainForm.conn)
+        Dim values As Object() = {num, position, name, form, units, low, high}
+        For Each param In {"@Num", "@Position", "@Name", "@Form", "@Units", "@Low", "@High"}
+            cmd.Parameters.AddWithValue(param, values(cmd.Parameters.Count))
+        Next
+        cmd.ExecuteNonQuery()
+        MyProject.Forms.MainForm.FillTests()
+    End Sub
+
+    ''' <summary>Types a result into a row's result cell, as the grid's editing control takes it.</summary>
+    Sub TypeResult(ByVal grid As ZENROVIA.GridTest, ByVal row As Integer, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        grid.BeginEdit(False)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>A key as the grid's own key handling takes it; True when the key is swallowed.</summary>
+    Function Press(ByVal grid As ZENROVIA.GridTest, ByVal key As Keys) As Boolean
+        Dim method = GetType(ZENROVIA.GridTest).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim result As Boolean = method.Invoke(grid, New Object() {New Message, key})
+        Application.DoEvents()
+        Return result
+    End Function
+
 End Module
