@@ -147,7 +147,7 @@ err_handler:
 				' This takes Controls(0) as the table AddTable just created, so following numbers
 				' go into it until "*" or the next "np".
 				curTable = curControl.Controls(0)
-			ElseIf s.StartsWith("hr") OrElse s.StartsWith("hw") OrElse s.Equals("an") Then
+			ElseIf s = "hr" OrElse s = "hm" OrElse s = "hw" OrElse s = "an" Then ' any case: a build saves these as typed in the menu (HR, HM, HW, AN)
 				AddTable(s)
 				curTable = Nothing
 
@@ -326,7 +326,7 @@ err_handler:
 		Dim p As Control = sender.Parent
 		Dim i As Integer = p.Controls.IndexOf(sender)
 		' Bit 8 of KeyState is the Ctrl key.
-		Dim copyme As Boolean = ((e.KeyState And 8) = 8) 'CTRL key pressed
+		Dim copyme As Boolean = ((e.KeyState And 8) = 8) OrElse Control.ModifierKeys.HasFlag(Keys.Control) 'CTRL key pressed
 
 		If TypeOf p Is GroupBox AndAlso TypeOf Me.dragControl Is GroupBox Then
 			Me.dragControl = Nothing
@@ -403,6 +403,7 @@ err_handler:
 		' other than the left one cancels it.
 		If dragControl IsNot Nothing AndAlso (dragBoxFromMouseDown <> Rectangle.Empty And Not dragBoxFromMouseDown.Contains(e.X, e.Y)) Then
 			If e.Button = MouseButtons.Left Then
+				dragBoxFromMouseDown = Rectangle.Empty ' Mono's drag loop sends button-less moves here
 				dragControl.DoDragDrop(dragControl.Name, DragDropEffects.Move)
 			Else
 				dragControl = Nothing

@@ -131,7 +131,7 @@ errHandler:
             ElseIf sender.BackColor = Color.Yellow Then
                 ' Bit 8 of KeyState is the Ctrl key. With Ctrl held, the control from AddTest is
                 ' dropped instead, and the dragged test stays in its table.
-                If (e.KeyState And 8) = 8 Then
+                If (e.KeyState And 8) = 8 OrElse Control.ModifierKeys.HasFlag(Keys.Control) Then
                     dragControl = AddTest(dragControl.Name)
                 End If
                 sender.Controls.Add(dragControl)
@@ -207,7 +207,7 @@ errHandler:
         ElseIf name.Equals("HR") Then
             t.DropDownItems.Add(My.Resources.hrReserveFormula).Name = "HR"
             t.DropDownItems.Add(My.Resources.hrMaximumFormula).Name = "HM"
-        Else
+        ElseIf count = 0 Then
             t.Name = name
         End If
         If Control.MousePosition.X < 50 Then
