@@ -28,6 +28,7 @@ Public Class Exercises
 
         command = New SqlCeCommand("SELECT DISTINCT " & MainForm.curLanguage & "Equip as Name FROM Exercises ORDER BY " & MainForm.curLanguage & "Equip", MainForm.conn)
         ComboEquipment.DataSource = command.ExecuteResultSet(ResultSetOptions.Scrollable Or ResultSetOptions.Insensitive)
+        LabelClearImage.SendToBack()
 
         If Me.Tag.ToString.Length = 0 Then
             ComboLevel.SelectedIndex = -1
@@ -51,7 +52,7 @@ Public Class Exercises
             End With
             With rs
                 .Read()
-                Me.Text = String.Concat(Me.Text, " (", .Item(0), ")")
+                Me.Text = String.Concat(Me.Text, " (", .Item(0).ToString, ")")
                 TextExerciseName.Text = .Item(1 + exNum).ToString
                 TextDescription.Text = .Item(3 + exNum).ToString
                 ' Muscles are stored as space-separated indices with a space on both ends, for
@@ -196,7 +197,7 @@ Public Class Exercises
                 If My.Computer.FileSystem.FileExists(imagePath) Then
                     My.Computer.FileSystem.DeleteFile(imagePath)
                 End If
-                PicExercise.Image.Save(imagePath)
+                PicExercise.Image.Save(imagePath.Replace("\"c, IO.Path.DirectorySeparatorChar))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
@@ -280,7 +281,7 @@ Public Class Exercises
     End Sub
 
     Private Sub LabelClearImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelClearImage.Click
-        PicExercise.Image.Dispose()
+        If PicExercise.Image IsNot Nothing Then PicExercise.Image.Dispose()
         PicExercise.Image = Nothing
         ' LabelClearImage is in front only while a picture is shown. Sending it back hides it
         ' again.

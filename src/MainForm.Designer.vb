@@ -144,15 +144,19 @@ Partial Class MainForm
         Me.GridTest.Name = "GridTest"
         resources.ApplyResources(Me.ColumnTest, "ColumnTest")
         Me.ColumnTest.ReadOnly = True
+        Me.ColumnTest.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColumnTest.Name = "ColumnTest"
         resources.ApplyResources(Me.ColumnResult, "ColumnResult")
+        Me.ColumnResult.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColumnResult.Name = "ColumnResult"
         resources.ApplyResources(Me.ColumnUnits, "ColumnUnits")
         Me.ColumnUnits.ReadOnly = True
+        Me.ColumnUnits.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColumnUnits.Name = "ColumnUnits"
         resources.ApplyResources(Me.ColumnNote, "ColumnNote")
         Me.ColumnNote.ReadOnly = True
         Me.ColumnNote.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.ColumnNote.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ColumnNote.Name = "ColumnNote"
         '
         'PanelQ

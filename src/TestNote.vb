@@ -11,6 +11,7 @@ Public Class TestNote
     ButtonSave.Click
         Dim note As String = TextNote.Text.Trim
         With MainForm
+            .GridTest.EndEdit()
         ' сохраняем замечание
             If (note.Length > 0) Then
                 .rTests.SetString(7, note)
