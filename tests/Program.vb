@@ -50,4 +50,28 @@ Module Program
         Return result
     End Function
 
+    ''' <summary>A private member of a form, read, set or called as its own code does.</summary>
+    Function Member(ByVal target As Object, ByVal name As String, ParamArray ByVal args As Object()) As Object
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim field = target.GetType().GetField(name, flags)
+        If field Is Nothing Then Return target.GetType().GetMethod(name, flags).Invoke(target, args)
+        If args.Length > 0 Then field.SetValue(target, args(0))
+        Return field.GetValue(target)
+    End Function
+
+    ''' <summary>Runs an action while a timer closes the message boxes that it shows; gives their captions.</summary>
+    Function MessagesShownBy(ByVal action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If f.GetType.Name = "MessageBoxForm" Then captions.Add(f.Text) : f.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        action()
+        timer.Stop()
+        Return captions
+    End Function
+
 End Module
