@@ -191,7 +191,7 @@ Public Class Composite
                                 ' The weight is the text after "*" up to the next comma. Any parse
                                 ' failure leaves the default "1".
                                 Dim indexF As Integer = LabelMaleWeight.Tag.ToString.IndexOf(testName)
-                                Dim indexE As Integer = LabelMaleWeight.Tag.ToString.IndexOf(",", indexF)
+                                Dim indexE As Integer = LabelMaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelMaleWeight.Tag.ToString.IndexOf("]", indexF))
 
                                 Dim splitText() As String = Split(LabelMaleWeight.Tag.ToString.Substring(indexF, indexE - indexF), "*")
 
@@ -210,7 +210,7 @@ Public Class Composite
                         If comm Then 'test value of composite...
                             Try
                                 Dim indexF As Integer = LabelFemaleWeight.Tag.ToString.IndexOf(testName)
-                                Dim indexE As Integer = LabelFemaleWeight.Tag.ToString.IndexOf(",", indexF)
+                                Dim indexE As Integer = LabelFemaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelFemaleWeight.Tag.ToString.IndexOf("]", indexF))
                                 Dim splitText() As String = Split(LabelFemaleWeight.Tag.ToString.Substring(indexF, indexE - indexF), "*")
 
                                 If splitText.Length > 0 AndAlso IsNumeric(splitText(1)) Then

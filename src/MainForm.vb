@@ -64,7 +64,7 @@ Public Class MainForm
             lbl.Cursor = Cursors.Hand
             lbl.ContextMenuStrip = ContextMenuTest
             If rP.IsDBNull(4) Then lbl.Font = New Font(lbl.Font, FontStyle.Bold)
-            AddHandler lbl.Click, AddressOf TestLabel_Click
+            AddHandler lbl.MouseClick, AddressOf TestLabel_MouseClick
             PanelTests.Controls.Add(lbl)
         End While
         FillGrid()
@@ -94,8 +94,9 @@ Public Class MainForm
         FillTests()
     End Sub
 
-    Private Sub TestLabel_Click(ByVal sender As Object, ByVal e As EventArgs)
-        OpenTests(CInt(sender.Name))
+    Private Sub TestLabel_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+        ' Group headers are not tests; the right button opens the label's menu.
+        If e.Button = MouseButtons.Left AndAlso Not sender.Font.Bold Then OpenTests(CInt(sender.Name))
     End Sub
 
     Private Sub MenuNewTest_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuNewTest.Click

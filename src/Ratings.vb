@@ -78,6 +78,7 @@ Public Class Ratings
         End With
         tabRes.Dispose()
         tabRes = Nothing
+        GridT.CancelEdit() ' Mono's combo editor, opened before the grid shows, would blank the first rating
     End Sub
 
     Private Sub ButtonNewRating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNewRating.Click

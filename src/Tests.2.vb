@@ -129,6 +129,7 @@ Partial Public Class Tests
 
         ' In case renamed (ie. main norm changed)
         AgeTabs.TabPages(0).Name = "0"
+        TextQTotal.CausesValidation = GroupBoxQ.Visible ' Mono validates hidden controls too when a form closes
 
         ' Set up the rating menu
         FillRatingsMenu()

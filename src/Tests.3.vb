@@ -20,6 +20,7 @@ Partial Public Class Tests
                 composite.Text = e.ClickedItem.Text
                 composite.LabelMaleWeight.Tag = Me.Formula0.Text
                 composite.LabelFemaleWeight.Tag = Me.Formula1.Text
+                ContextMenuStripFunctions.Close() ' Mono leaves the menu open over the dialog and after it
                 composite.ShowDialog(Me)
                 Me.Formula0.Text = composite.LabelMaleWeight.Tag.ToString
                 Me.Formula1.Text = composite.LabelFemaleWeight.Tag.ToString
@@ -229,6 +230,7 @@ Partial Public Class Tests
         Select Case e.ClickedItem.Name
             Case "ToolStripMenuEditRatings"
                 Dim ratingsDlg As New Ratings()
+                ContextMenuStripRatings.Close() ' Mono leaves the menu open over the dialog and after it
                 ratingsDlg.ShowDialog(Me)
 
                 If ratingsDlg.DialogResult = Windows.Forms.DialogResult.OK Then

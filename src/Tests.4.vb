@@ -239,6 +239,7 @@ Partial Public Class Tests
             End With
 
             Me.QBindingSource.DataSource = Me.qTable
+            Me.GridQ.DataSource = Nothing : Me.GridQ.DataSource = Me.QBindingSource ' Mono binds the columns only when the grid's DataSource is set
 
             Dim r As DataRow
             Dim n As Integer
