@@ -45,6 +45,29 @@ Public Class ExercisesTests
     End Sub
 
     <Fact>
+    Sub CtrlSaveImportsAFolderOfPictures()
+        Dim main As ZENROVIA.MainForm = StartMain()
+        Dim folder As String = IO.Path.Combine(main.dataDir, "import")
+        IO.Directory.CreateDirectory(folder)
+        For Each name In {"Lunge.png", "Squat.png", "Push.up.png"}
+            Using picture As New Bitmap(4, 4) : picture.Save(IO.Path.Combine(folder, name)) : End Using
+        Next
+        Dim f = NewExercise("")
+        f.Activate()
+        Process.Start("xdotool", "keydown ctrl").WaitForExit()
+        Application.DoEvents()
+        Try
+            Assert.Single(MessagesShownBy(Sub() f.ButtonSave.PerformClick(), folder))
+        Finally
+            Process.Start("xdotool", "keyup ctrl").WaitForExit()
+        End Try
+        Dim num = Scalar("SELECT Num FROM Exercises WHERE English = 'Push'")
+        Assert.Equal(3, CInt(Scalar("SELECT COUNT(*) FROM Exercises WHERE English IN ('Lunge', 'Squat', 'Push')")))
+        Assert.True(IO.File.Exists(main.dataDir & "Exercises" & IO.Path.DirectorySeparatorChar & num.ToString))
+        main.Close()
+    End Sub
+
+    <Fact>
     Sub LevelModalityAndAFreshNameAreRequired()
         Dim main As ZENROVIA.MainForm = StartMain()
         NewExercise("Squat").ButtonSave.PerformClick()

@@ -59,13 +59,27 @@ Module Program
         Return field.GetValue(target)
     End Function
 
-    ''' <summary>Runs an action while a timer closes the message boxes that it shows; gives their captions.</summary>
-    Function MessagesShownBy(ByVal action As Action) As List(Of String)
+    ''' <summary>Runs an action while a timer closes the message boxes that it shows (their captions are
+    ''' returned) and answers its input boxes with the given texts, in turn.</summary>
+    Function MessagesShownBy(ByVal action As Action, ParamArray ByVal answers As String()) As List(Of String)
         Dim captions As New List(Of String)
+        Dim answered As Integer
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                       If f.GetType.Name = "MessageBoxForm" Then captions.Add(f.Text) : f.Close()
+                                       If f.GetType.Name = "MessageBoxForm" Then
+                                           captions.Add(f.Text) : f.Close()
+                                       ElseIf f.Modal AndAlso answered < answers.Length AndAlso f.Controls.OfType(Of TextBox).Any Then
+                                           f.Controls.OfType(Of TextBox).First.Text = answers(answered)
+                                           answered += 1
+                                           f.DialogResult = DialogResult.OK
+                                       ElseIf f.Modal AndAlso answered < answers.Length AndAlso f.Controls.OfType(Of TreeView).Any Then
+                                           ' Mono's folder browser: its dialog takes the folder, then OK.
+                                           Dim dialog As Object = Member(f, "owner")
+                                           Member(dialog, "selectedPath", answers(answered))
+                                           answered += 1
+                                           f.DialogResult = DialogResult.OK
+                                       End If
                                    Next
                                End Sub
         timer.Start()
