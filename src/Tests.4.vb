@@ -285,8 +285,9 @@ Partial Public Class Tests
     End Sub
 
     Private Sub ButtonResponseMinus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonResponseMinus.Click
-        Me.QBindingSource.MoveLast()
-        Me.QBindingSource.RemoveCurrent()
+        ' The current cell leaves the last row first: Mono's grid would keep it on the removed row.
+        Me.GridQ.CurrentCell = Me.GridQ.Rows(0).Cells(2)
+        Me.QBindingSource.RemoveAt(Me.QBindingSource.Count - 1)
         ' Disabled once the grid shows two rows or fewer, so each question keeps at least two
         ' answers.
         Me.ButtonResponseMinus.Enabled = Me.GridQ.RowCount > 2

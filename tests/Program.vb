@@ -42,6 +42,14 @@ Module Program
         grid.EndEdit()
     End Sub
 
+    ''' <summary>Types into a cell of any grid, as its editing control takes it.</summary>
+    Sub TypeCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(False)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
     ''' <summary>A key as the grid's own key handling takes it; True when the key is swallowed.</summary>
     Function Press(ByVal grid As ZENROVIA.GridTest, ByVal key As Keys) As Boolean
         Dim method = GetType(ZENROVIA.GridTest).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -87,5 +95,21 @@ Module Program
         timer.Stop()
         Return captions
     End Function
+
+    ''' <summary>Runs an action while a timer hands the first dialog of type T that it shows to the given steps.</summary>
+    Sub WithDialog(Of T As Form)(ByVal action As Action, ByVal steps As Action(Of T))
+        Dim done As Boolean
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   If done OrElse f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                   done = True
+                                   steps(f)
+                               End Sub
+        timer.Start()
+        action()
+        timer.Stop()
+        Assert.True(done)
+    End Sub
 
 End Module
