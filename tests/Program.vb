@@ -76,7 +76,8 @@ Module Program
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.GetType.Name = "MessageBoxForm" Then
-                                           captions.Add(f.Text) : f.Close()
+                                           captions.Add(f.Text)
+                                           If answerOk Then f.DialogResult = DialogResult.OK Else f.Close()
                                        ElseIf f.Modal AndAlso answered < answers.Length AndAlso f.Controls.OfType(Of TextBox).Any Then
                                            f.Controls.OfType(Of TextBox).First.Text = answers(answered)
                                            answered += 1
@@ -94,6 +95,18 @@ Module Program
         action()
         timer.Stop()
         Return captions
+    End Function
+
+    Private answerOk As Boolean
+
+    ''' <summary>As MessagesShownBy, but its message boxes are answered OK instead of closed (Cancel).</summary>
+    Function MessagesAnsweredOkBy(ByVal action As Action, ParamArray ByVal answers As String()) As List(Of String)
+        answerOk = True
+        Try
+            Return MessagesShownBy(action, answers)
+        Finally
+            answerOk = False
+        End Try
     End Function
 
     ''' <summary>Runs an action while a timer hands the first dialog of type T that it shows to the given steps.</summary>
