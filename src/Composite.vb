@@ -188,7 +188,7 @@ Public Class Composite
                         maleText = "1" 'default value
                         If comm Then 'test value of composite...
                             Try
-                                ' The weight is the text after "*" up to the next comma. Any parse
+                                ' The weight is the text after "*" up to the next comma or ")". Any parse
                                 ' failure leaves the default "1".
                                 Dim indexF As Integer = LabelMaleWeight.Tag.ToString.IndexOf(testName)
                                 Dim indexE As Integer = LabelMaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelMaleWeight.Tag.ToString.IndexOf("]", indexF))

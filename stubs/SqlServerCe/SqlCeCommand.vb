@@ -50,9 +50,6 @@ Namespace System.Data.SqlServerCe
         Public ReadOnly Property Parameters As New SqlCeParameterCollection
         Private rangeKeys As Object()
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal commandText As String, Optional ByVal connection As SqlCeConnection = Nothing)
             Me.CommandText = commandText
             Me.Connection = connection

@@ -13,10 +13,8 @@ Namespace System.Data.SqlServerCe
     End Enum
 
     <Flags()> Public Enum ResultSetOptions
-        None = 0
         Updatable = 1
         Scrollable = 2
-        Sensitive = 4
         Insensitive = 8
     End Enum
 
@@ -40,12 +38,6 @@ Namespace System.Data.SqlServerCe
         Public Sub Close()
             Inner.Close()
         End Sub
-
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return Inner.State
-            End Get
-        End Property
 
         Public Function CreateCommand() As SqlCeCommand
             Return New SqlCeCommand(String.Empty, Me)
