@@ -33,6 +33,7 @@ Public Class Exercises
         If Me.Tag.ToString.Length = 0 Then
             ComboLevel.SelectedIndex = -1
             ComboModality.SelectedIndex = -1
+            ComboEquipment.SelectedIndex = -1
             ComboEquipment.Text = String.Empty
         Else
             ' The English and Language columns sit side by side, so exNum = 1 moves each read to

@@ -60,6 +60,7 @@ Public Class GridTest
 
         ElseIf (Keys.Control Or keyData) = keyData OrElse _
             (Keys.Alt Or keyData) = keyData OrElse _
+            keyData = (Keys.ShiftKey Or Keys.Shift) OrElse _
             Not My.Forms.MainOptionsForm.MathSignOption.Checked AndAlso (keyData = Keys.Right OrElse _
                          keyData = Keys.Left) OrElse keyData = Keys.Delete OrElse _
             keyData >= Keys.F1 AndAlso keyData <= Keys.F19 Then

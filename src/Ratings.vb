@@ -91,6 +91,7 @@ Public Class Ratings
         With GridT
             .Rows.Add(CType(tab, Object()))
             .CurrentCell = .Item(1, .RowCount - 1)
+            .CancelEdit() ' as in Ratings_Load: Mono would blank the new rating
             .Focus()
         End With
     End Sub

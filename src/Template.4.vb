@@ -15,7 +15,7 @@ Partial Public Class Template
         On Error GoTo err_
 
         If e.ClickedItem.Name.Length = 0 Then Exit Sub
-        e.ClickedItem.Owner.Dispose()
+        Call If(e.ClickedItem.OwnerItem, e.ClickedItem).Owner.Dispose() ' the whole Build menu, also from Append
 
         Dim CellsCount, UnitsInd, DespairInd, ZeroInd, n1Ind, TPInd, num, rowsCount As Integer
         Dim language As String
@@ -177,7 +177,7 @@ Partial Public Class Template
                         Case "TP" : FillTP(name.Trim.Split(), ctrl.Tag.Substring(2, 1))
                         Case "HR", "HM"
 
-                            Dim Width As Single = IIf(ctrl.Tag.Equals("hr"), 0.9, 0.8)
+                            Dim Width As Single = IIf(ctrl.Tag = "hr", 0.9, 0.8)
                             Dim CColumns As Integer = curTable.Columns.Count
 
                             curRow = curTable.Rows.First

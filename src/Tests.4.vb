@@ -9,7 +9,9 @@ Partial Public Class Tests
         Me.ContextMenuStripRatings.Show(MousePosition)
     End Sub
 
-    Private Sub NumberBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumberBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _
+        TextLow.KeyPress, TextHigh.KeyPress, M0TextBox.KeyPress, M1TextBox.KeyPress, M2TextBox.KeyPress, M3TextBox.KeyPress,
+        F0TextBox.KeyPress, F1TextBox.KeyPress, F2TextBox.KeyPress, F3TextBox.KeyPress
         ' Control keys such as Backspace pass. Only the listed characters are accepted, and their
         ' order or count is not checked.
         If Char.IsControl(e.KeyChar) Then Exit Sub

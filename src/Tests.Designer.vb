@@ -170,7 +170,6 @@ Partial Class Tests
         'ButtonSave
         '
         resources.ApplyResources(Me.ButtonSave, "ButtonSave")
-        Me.ButtonSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.ButtonSave.Name = "ButtonSave"
         '
         'ButtonCancel
