@@ -41,6 +41,10 @@ Public Class ExercisesTests
         f.ButtonSave.PerformClick()
         Assert.Equal("Incline press", Scalar("SELECT English FROM Exercises WHERE Num = " & num))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Exercises")))
+        f = OpenExercise("")
+        f.ComboEquipment.SelectedIndex = 0
+        Assert.Equal("Barbell", f.ComboEquipment.Text)
+        f.Close()
         main.Close()
     End Sub
 

@@ -28,6 +28,7 @@ Public Class GridTestTests
     <Fact>
     Sub TabGoesToMissingOrOutOfRangeResultsAndWraps()
         Dim main As ZENROVIA.MainForm = StartWithResults()
+        AddTest(304, 7, "Posture", 4)
         With main.GridTest
             TypeResult(main.GridTest, 5, "12")
             TypeResult(main.GridTest, 2, "150")
@@ -35,9 +36,15 @@ Public Class GridTestTests
             Press(main.GridTest, Keys.Tab)
             Assert.Equal(4, .CurrentRow.Index)
             Press(main.GridTest, Keys.Tab)
+            Assert.Equal(6, .CurrentRow.Index)
+            Press(main.GridTest, Keys.Tab)
             Assert.Equal(0, .CurrentRow.Index)
             Press(main.GridTest, Keys.Shift Or Keys.Tab)
-            Assert.Equal(5, .CurrentRow.Index)
+            Assert.Equal(6, .CurrentRow.Index)
+            ' Shift alone, before the Tab, reaches the observation row; the timer closes a note dialog should it open.
+            Dim passedOn As Boolean
+            MessagesShownBy(Sub() passedOn = Not Press(main.GridTest, Keys.ShiftKey Or Keys.Shift), "")
+            Assert.True(passedOn)
             Press(main.GridTest, Keys.Shift Or Keys.Tab)
             Assert.Equal(4, .CurrentRow.Index)
         End With

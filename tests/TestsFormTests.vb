@@ -135,6 +135,22 @@ Public Class TestsFormTests
     End Sub
 
     <Fact>
+    Sub FirstRatingIsSavedFromNewUntouched()
+        Dim main As ZENROVIA.MainForm = StartMain()
+        Dim f = OpenTest(Nothing)
+        Member(f, "R_Click", f.R0Label, EventArgs.Empty)
+        WithDialog(Of ZENROVIA.Ratings)(Sub() Pick(f, "ContextMenuStripRatings_ItemClicked", f.ContextMenuStripRatings, f.ToolStripMenuEditRatings),
+                                        Sub(d)
+                                            d.ButtonNewRating.PerformClick()
+                                            d.GridT.EndEdit() ' as the click on Save leaves the cell
+                                            d.ButtonSave.PerformClick()
+                                        End Sub)
+        Assert.Equal("0 " & ZENROVIA.My.Resources.newRating, Scalar("SELECT group_concat(RatingNum || ' ' || English) FROM Ratings"))
+        f.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
     Sub AverageRatingsFormulaIsBuiltFromTheCheckedTestsAndWeights()
         Dim main As ZENROVIA.MainForm = StartMain()
         AddTest(301, 3, "Push-ups", 0, "reps")
@@ -199,6 +215,10 @@ Public Class TestsFormTests
         f.Formula1.Text = "2 * [Sit-ups]"
         Assert.Equal({"Invalid entry"}, MessagesShownBy(Sub() f.ButtonSave.PerformClick()))
         Assert.Equal(3L, Scalar("SELECT COUNT(*) FROM Prop"))
+        Assert.Equal(DialogResult.None, f.DialogResult) ' a refusal leaves the dialog open
+        Dim letter As New KeyPressEventArgs("x"c)
+        Member(f.M0TextBox, "OnKeyPress", letter)
+        Assert.True(letter.Handled)
         Assert.False(f.IsDisposed)
         f.Close()
         main.Close()

@@ -44,14 +44,15 @@ Public Class WordBuildTests
     <Fact>
     Sub BuildSavesTheTemplateWithItsBookmarksAndItsLayout()
         Dim main = StartWithTests()
-        Dim lines = Build(main, " npStrength" & Chr(189) & "tests 501 TL3 502 * hr npFlexibility TP+ 503 * ", "CoverPage.doc")
+        Dim lines = Build(main, " npStrength" & Chr(189) & "tests 501 TL3 502 * HR npFlexibility TP+ 503 * ", "CoverPage.doc")
         Assert.Contains("P|" & Chr(12) & "Strength tests", lines)
         Assert.Contains("P|" & Chr(12) & "Flexibility", lines)
         Assert.Contains("C 108|Push-ups", lines)
         Assert.Contains("C 360|~score reps", lines)
         Assert.Contains("C 180|Grip", lines)
-        Assert.Subset(New HashSet(Of String)(Marks(lines)), New HashSet(Of String)({"Section_j", "Section_i", "Test_501_Table", "Score_502_Book", "hr", "ScorePast_503_Row"}))
-        Assert.Equal(" npStrength" & Chr(189) & "tests 501 TL3 502 * hr  * npFlexibility TP+ 503 * ", Scalar("SELECT Tests FROM TestGroups WHERE Name = 'Mine`'"))
+        Assert.Contains("C 90|90%", lines) ' the reserve formula's 80/85/90 %
+        Assert.Subset(New HashSet(Of String)(Marks(lines)), New HashSet(Of String)({"Section_j", "Section_i", "Test_501_Table", "Score_502_Book", "HR", "ScorePast_503_Row"}))
+        Assert.Equal(" npStrength" & Chr(189) & "tests 501 TL3 502 * HR  * npFlexibility TP+ 503 * ", Scalar("SELECT Tests FROM TestGroups WHERE Name = 'Mine`'"))
         main.FillMenus()
         Assert.Contains("Mine", main.MenuTemplates.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
     End Sub
