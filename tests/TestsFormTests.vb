@@ -28,6 +28,12 @@ Public Class TestsFormTests
         Pick(f, "ContextMenuStripRatings_ItemClicked", f.ContextMenuStripRatings, f.ContextMenuStripRatings.Items(ratingID))
     End Sub
 
+    ''' <summary>The Ratings dialog, opened from the R0 label's menu, handed to the steps.</summary>
+    Private Sub EditRatings(ByVal f As ZENROVIA.Tests, ByVal steps As Action(Of ZENROVIA.Ratings))
+        Member(f, "R_Click", f.R0Label, EventArgs.Empty)
+        WithDialog(Of ZENROVIA.Ratings)(Sub() Pick(f, "ContextMenuStripRatings_ItemClicked", f.ContextMenuStripRatings, f.ToolStripMenuEditRatings), steps)
+    End Sub
+
     Private Function TabTexts(ByVal f As ZENROVIA.Tests) As String()
         Return f.AgeTabs.TabPages.Cast(Of TabPage).Select(Function(t) t.Text).ToArray
     End Function
@@ -117,16 +123,15 @@ Public Class TestsFormTests
         Dim main As ZENROVIA.MainForm = StartWithRatings()
         Dim f = OpenTest(Nothing)
         Rate(f, f.R0Label, "60")
-        WithDialog(Of ZENROVIA.Ratings)(Sub() Pick(f, "ContextMenuStripRatings_ItemClicked", f.ContextMenuStripRatings, f.ToolStripMenuEditRatings),
-                                        Sub(d)
-                                            d.ButtonNewRating.PerformClick()
-                                            TypeCell(d.GridT, 3, 1, "4")
-                                            TypeCell(d.GridT, 3, 2, "Excellent")
-                                            TypeCell(d.GridT, 0, 2, "Very poor")
-                                            d.GridT.CurrentCell = d.GridT(1, 1)
-                                            d.ButtonDeleteRating.PerformClick()
-                                            d.ButtonSave.PerformClick()
-                                        End Sub)
+        EditRatings(f, Sub(d)
+            d.ButtonNewRating.PerformClick()
+            TypeCell(d.GridT, 3, 1, "4")
+            TypeCell(d.GridT, 3, 2, "Excellent")
+            TypeCell(d.GridT, 0, 2, "Very poor")
+            d.GridT.CurrentCell = d.GridT(1, 1)
+            d.ButtonDeleteRating.PerformClick()
+            d.ButtonSave.PerformClick()
+        End Sub)
         Assert.Equal("0 Very poor|2 Good|4 Excellent", Scalar("SELECT group_concat(RatingNum || ' ' || English, '|') FROM (SELECT * FROM Ratings ORDER BY RatingNum)"))
         Assert.Equal(6, f.ContextMenuStripRatings.Items.Count)
         Assert.Equal("0  Very poor", f.R0Label.Text)
@@ -138,13 +143,11 @@ Public Class TestsFormTests
     Sub FirstRatingIsSavedFromNewUntouched()
         Dim main As ZENROVIA.MainForm = StartMain()
         Dim f = OpenTest(Nothing)
-        Member(f, "R_Click", f.R0Label, EventArgs.Empty)
-        WithDialog(Of ZENROVIA.Ratings)(Sub() Pick(f, "ContextMenuStripRatings_ItemClicked", f.ContextMenuStripRatings, f.ToolStripMenuEditRatings),
-                                        Sub(d)
-                                            d.ButtonNewRating.PerformClick()
-                                            d.GridT.EndEdit() ' as the click on Save leaves the cell
-                                            d.ButtonSave.PerformClick()
-                                        End Sub)
+        EditRatings(f, Sub(d)
+            d.ButtonNewRating.PerformClick()
+            d.GridT.EndEdit() ' as the click on Save leaves the cell
+            d.ButtonSave.PerformClick()
+        End Sub)
         Assert.Equal("0 " & ZENROVIA.My.Resources.newRating, Scalar("SELECT group_concat(RatingNum || ' ' || English) FROM Ratings"))
         f.Close()
         main.Close()
