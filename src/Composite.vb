@@ -190,7 +190,7 @@ Public Class Composite
                             Try
                                 ' The weight is the text after "*" up to the next comma or ")". Any parse
                                 ' failure leaves the default "1".
-                                Dim indexF As Integer = LabelMaleWeight.Tag.ToString.IndexOf(testName)
+                                Dim indexF As Integer = LabelMaleWeight.Tag.ToString.IndexOf("[" & testName & "]")
                                 Dim indexE As Integer = LabelMaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelMaleWeight.Tag.ToString.IndexOf("]", indexF))
 
                                 Dim splitText() As String = Split(LabelMaleWeight.Tag.ToString.Substring(indexF, indexE - indexF), "*")
@@ -209,7 +209,7 @@ Public Class Composite
                         femaleText = "1" 'default value
                         If comm Then 'test value of composite...
                             Try
-                                Dim indexF As Integer = LabelFemaleWeight.Tag.ToString.IndexOf(testName)
+                                Dim indexF As Integer = LabelFemaleWeight.Tag.ToString.IndexOf("[" & testName & "]")
                                 Dim indexE As Integer = LabelFemaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelFemaleWeight.Tag.ToString.IndexOf("]", indexF))
                                 Dim splitText() As String = Split(LabelFemaleWeight.Tag.ToString.Substring(indexF, indexE - indexF), "*")
 
@@ -229,6 +229,7 @@ Public Class Composite
                     bool = False
                 End If
             End While
+            reader.Close()
             .Dispose()
         End With
 

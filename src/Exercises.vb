@@ -133,6 +133,7 @@ Public Class Exercises
             .Parameters.Add("@CheckName", SqlDbType.NVarChar).Value = name
             If CInt(.ExecuteScalar) > 0 Then
                 MsgBox(My.Resources.duplicateName, MsgBoxStyle.Critical, My.Resources.invalidEntry)
+                .Dispose()
                 Exit Sub
             End If
             .Parameters.Clear()
@@ -235,6 +236,7 @@ Public Class Exercises
                 ' has this Num.
                 exists = .ExecuteScalar
             Loop Until exists Is Nothing
+            .Dispose()
         End With
 
         Return newNum
@@ -261,9 +263,9 @@ Public Class Exercises
                     ' The name is the text before the first dot, so "Push.up.jpg" gives "Push".
                     name = My.Computer.FileSystem.GetFileInfo(filePath).Name.Split("."c)(0)
                     exerciseNum = NewExerciseNum()
-                    .Parameters("Num").Value = exerciseNum
-                    .Parameters("English").Value = name
-                    .Parameters("Language").Value = name
+                    .Parameters("@Num").Value = exerciseNum
+                    .Parameters("@English").Value = name
+                    .Parameters("@Language").Value = name
 
                     Try
                         ' The file is copied before the insert runs. If the copy throws, that file

@@ -91,7 +91,7 @@ Partial Public Class Template
             End With
         Next
 
-        ReDim Preserve isNoGraph(mainDoc.Range().Tables.Item(1).Rows.Count - 1)
+        ReDim Preserve isNoGraph(mainDoc.Range().Tables.Item(1).Rows.Count)
         mainDoc.Range.Delete()
 
         If e.ClickedItem.Name.EndsWith(".dot") Then

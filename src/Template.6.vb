@@ -112,18 +112,22 @@ Partial Public Class Template
                         ' Replaces the first "name" in the row with the test name.
                         curRow.Range.Find.Execute("name", , , , , , , , , MainForm.rP(curLanguage), 1)
 
-                        For i = 1 To a
+                        ' j counts the kept rating columns: the pairs of the deleted ones are gone.
+                        j = 0
+                        For i = 1 To 5
+                            If String.IsNullOrEmpty(ratings(i)) Then Continue For
+                            j += 1
                             If Not MainForm.rP.IsDBNull(i + 11) Then
                                 If MainForm.rRatings.Seek(DbSeekOptions.FirstEqual, MainForm.rP(i + 11)) = True Then
                                     If MainForm.rRatings.Read Then
-                                        curRow.Cells(i * 2 + 2).Range.Font.Color = MainForm.colors(CInt(MainForm.rRatings(1)))
+                                        curRow.Cells(j * 2 + 2).Range.Font.Color = MainForm.colors(CInt(MainForm.rRatings(1)))
                                         Continue For
                                     End If
                                 End If
                             End If
                             ' When a rating is missing, both cells of its pair are cleared.
-                            curRow.Cells(i * 2 + 2).Range.Text = String.Empty
-                            curRow.Cells(i * 2 + 1).Range.Text = String.Empty
+                            curRow.Cells(j * 2 + 2).Range.Text = String.Empty
+                            curRow.Cells(j * 2 + 1).Range.Text = String.Empty
                         Next i
                     End If
 

@@ -125,7 +125,7 @@ Partial Public Class Template
     ''' not be opened.
     ''' </summary>
     Private Function OpenWord(ByRef doc As String, ByRef title As String) As Boolean
-        Dim nRtnFlag As Boolean
+        Dim nRtnFlag, started As Boolean
         'Check if there is a word document open with name(title)"
         'close the document if any
         Try
@@ -143,6 +143,7 @@ Partial Public Class Template
         Catch
             Try
                 w = CreateObject("Word.Application")
+                started = True
             Catch ex As Exception
                 MsgBox(My.Resources.msWordRequired, MsgBoxStyle.Critical)
                 Return True
@@ -161,8 +162,8 @@ Partial Public Class Template
             w.ActiveWindow.View.Type = 1
 
         Catch ex As Exception
-            ' Quit(0) discards changes.
-            w.Quit(0)
+            ' Quit(0) discards changes, so only an instance started here is quit.
+            If started Then w.Quit(0)
             w = Nothing
             MsgBox(ex.Message, vbCritical)
             nRtnFlag = True

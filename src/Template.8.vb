@@ -282,6 +282,7 @@ err_handler:
 
 	Private Sub Test_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
 		e.Effect = DragDropEffects.Move
+		If Me.dragControl Is Nothing Then Exit Sub ' a drag from another program
 
 		Dim p As Control = Me.dragControl.Parent
 		If sender Is Me.dragControl Then Exit Sub
@@ -307,7 +308,9 @@ err_handler:
 				y = sender.Height - 1
 			End If
 		End If
-		sender.CreateGraphics().DrawLine(Pens.Blue, 0, y, sender.width, y)
+		Using g As Graphics = sender.CreateGraphics()
+			g.DrawLine(Pens.Blue, 0, y, sender.width, y)
+		End Using
 		p2.ScrollControlIntoView(p2.GetNextControl(sender, (y <> 0)))
 	End Sub
 

@@ -78,7 +78,7 @@ errHandler:
         Dim tmppan As System.Windows.Forms.Panel
         Dim tmppos As Integer
         e.Effect = DragDropEffects.Move
-        If sender IsNot dragControl Then
+        If dragControl IsNot Nothing AndAlso sender IsNot dragControl Then
             If dragControl.Name.StartsWith("Marker") Then
                 Exit Sub
             End If
@@ -91,7 +91,9 @@ errHandler:
                 If tmppan Is tmptes AndAlso tmppan.Controls.IndexOf(dragControl) > tmppan.Controls.IndexOf(sender) Then
                     tmppos = sender.Height - 1
                 End If
-                sender.CreateGraphics.DrawLine(Pens.Blue, 0, tmppos, sender.width, tmppos)
+                Using g As Graphics = sender.CreateGraphics
+                    g.DrawLine(Pens.Blue, 0, tmppos, sender.width, tmppos)
+                End Using
             ElseIf sender.Tag.ToString.StartsWith("T") AndAlso dragControl.Parent IsNot sender Then
                 sender.BackColor = Color.Yellow
             End If
@@ -122,8 +124,8 @@ errHandler:
                     .Add(dragControl)
                     dragControl.BringToFront()
                     ' This loop rotates controls from tpos to the front until the dragged table
-                    ' reaches tpos. It stops on the first matching Tag.
-                    While .Item(tpos).Tag <> dragControl.Tag
+                    ' reaches tpos.
+                    While .Item(tpos) IsNot dragControl
                         .Item(tpos).BringToFront()
                     End While
                 End With
@@ -393,7 +395,7 @@ errHandler:
         e.Effect = DragDropEffects.Move
         ' A highlight only appears when not dragging the marker onto itself. Marker_DragDrop
         ' requires it.
-        If sender IsNot dragControl AndAlso sender IsNot dragControl.Parent Then
+        If dragControl IsNot Nothing AndAlso sender IsNot dragControl AndAlso sender IsNot dragControl.Parent Then
             sender.BackColor = Color.Yellow
         End If
     End Sub

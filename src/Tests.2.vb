@@ -169,8 +169,8 @@ Partial Public Class Tests
         Dim formDes As String
         Dim yesNo As Boolean
 
-        ' A failing statement shows its message and then resumes at the following statement, so
-        ' later steps still run and the form still closes.
+        ' A failing statement shows its message and ends the save; the form stays open, so the
+        ' entry can be corrected and saved again.
         On Error GoTo errorHandler
 
         ' Set the header string
@@ -259,6 +259,7 @@ Partial Public Class Tests
                 .CommandText = "INSERT Prop (Num, Position, English, Language) Values (" + curTest.ToString + ", " + newPos.ToString + ", @Name, @Name)"
                 .Parameters.Add("@Name", SqlDbType.NVarChar, 100).Value = titleStr
                 .ExecuteNonQuery()
+                Tag = curTest.ToString ' the row exists now: saving again after a failure updates it
 
                 ' If using the normal test form and this test was once a questionnaire (Q has records with this test number), clear the Q table
             ElseIf Not GroupBoxQ.Visible AndAlso qTable IsNot Nothing Then
@@ -276,7 +277,7 @@ Partial Public Class Tests
         For ii As Integer = normsTable.Rows.Count - 1 To 0 Step -1
             ' Stamps every norm row with the test number, so rows entered for a new test get their
             ' key before the adapter writes them.
-            normsTable.Rows(ii)(0) = curTest
+            If normsTable.Rows(ii).RowState <> DataRowState.Deleted Then normsTable.Rows(ii)(0) = curTest
         Next
         normsAdapter.Update(normsTable)
 
@@ -392,7 +393,7 @@ Partial Public Class Tests
 
 errorHandler:
         MsgBox(Err.Description)
-        Resume Next
+        Exit Sub
 
     End Sub
 
@@ -425,7 +426,7 @@ errorHandler:
                 Else
                     ' Check the last part
                     tmpFormula3 = Split(tmpFormula2(0), " ", , CompareMethod.Text)
-                    tmpStr = Replace(tmpFormula2(0), tmpFormula3(UBound(tmpFormula3)), String.Empty, , , CompareMethod.Text).Trim
+                    tmpStr = Strings.Left(tmpFormula2(0), InStrRev(tmpFormula2(0), " ")).Trim
                     .Parameters( 0).Value = tmpStr
                     .Parameters( 1).Value = tmpFormula3(UBound(tmpFormula3))
                     .CommandText = "SELECT Num FROM Prop WHERE " + MainForm.curLanguage + " = @TestName AND Units = @Units"
@@ -435,6 +436,7 @@ errorHandler:
                 End If
                 reader.Close()
             Next
+            .Dispose()
         End With
         Return f
     End Function

@@ -340,9 +340,9 @@ Partial Public Class Tests
         End If
     End Sub
     ''' <summary>
-    ''' M0 and F0 have no lower bound, so only levels 1 to 3 are checked. Each box must be strictly
-    ''' greater than the box one level below for the same sex. For example, M0 = 10 with M1 = 10 is
-    ''' rejected and focus stays in M1.
+    ''' M0 and F0 have no lower bound, so only levels 1 to 3 are checked here (M0 and F0 need only be
+    ''' numbers, M0_F0_TextBox_Validating). Each box must be strictly greater than the box one level
+    ''' below for the same sex. For example, M0 = 10 with M1 = 10 is rejected and focus stays in M1.
     ''' </summary>
     Private Sub M_F_TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) _
         Handles M1TextBox.Validating, M2TextBox.Validating, M3TextBox.Validating, F1TextBox.Validating, _
@@ -368,6 +368,13 @@ Partial Public Class Tests
         End Select
         If minVal >= CSng(txtScores.Text.Trim) Then
             MsgBox(My.Resources.enterScoresLowestHighest, MsgBoxStyle.Critical, Me.Text)
+            e.Cancel = True
+        End If
+    End Sub
+    Private Sub M0_F0_TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) _
+        Handles M0TextBox.Validating, F0TextBox.Validating
+        If sender.Text.Trim.Length > 0 AndAlso Not IsNumeric(sender.Text) Then
+            MsgBox(My.Resources.validNumber, MsgBoxStyle.Critical, My.Resources.invalidEntry)
             e.Cancel = True
         End If
     End Sub

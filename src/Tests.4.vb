@@ -205,9 +205,10 @@ Partial Public Class Tests
         ContextMenuStripClients.ItemClicked
         If e.ClickedItem.Name.Length > 0 Then
             With CType(IIf(TypeOf sender Is ContextMenuStrip, Me.ContextMenuStripClients.Tag, Me.ContextMenuStripTests.Tag), TextBox)
+                Dim start As Integer = .SelectionStart
                 ' The reference is inserted in brackets, so "Age" becomes "[Age]".
                 .SelectedText = "[" & e.ClickedItem.Text & "]"
-                .SelectionStart = .SelectionStart + e.ClickedItem.Text.Length + 2
+                .SelectionStart = start + e.ClickedItem.Text.Length + 2
                 .Focus()
             End With
         End If
@@ -323,9 +324,10 @@ Partial Public Class Tests
         If NewTotal < OldTotal Then
             If MsgBox(My.Resources.areYouSure & vbNewLine & vbNewLine & "You are about to DELETE " & (OldTotal - NewTotal).ToString & " questions.", MsgBoxStyle.OkCancel, Me.GroupBoxQ.Text) = MsgBoxResult.Ok Then
                 For q As Integer = NewTotal + 1 To OldTotal
-                    While Me.qTable.Rows(Me.qTable.Rows.Count - 1).Item(1).ToString.Equals(q.ToString)
-                        Me.qTable.Rows.RemoveAt(Me.qTable.Rows.Count - 1)
-                    End While
+                    ' Delete marks saved rows, so that the adapter deletes them from Q on save.
+                    For Each r As DataRow In Me.qTable.Select("QNum = " & q)
+                        r.Delete()
+                    Next
                     Me.ComboQNum.Items.RemoveAt(Me.ComboQNum.Items.Count - 1)
                 Next
             Else

@@ -150,14 +150,14 @@ Public Class Worksheet
         Next
     End Sub
     Private Function OpenWord(ByRef doc As String, ByRef title As String) As Boolean
-        Dim subError As Boolean
+        Dim subError, started As Boolean
         Try
             ' GetObject throws when Word is not running, which falls through to CreateObject. Open
-            ' documents whose name equals title are closed with their changes saved.
+            ' documents named as title's file are closed with their changes saved.
             w = GetObject(, "Word.Application")
             If (w.Documents.Count > 0) Then
                 For Each d As Object In w.Documents
-                    If (d.Name = title) Then
+                    If (d.Name = My.Computer.FileSystem.GetName(title)) Then
                         d.Close(True)
                     End If
                 Next
@@ -165,6 +165,7 @@ Public Class Worksheet
         Catch
             Try
                 w = CreateObject("Word.Application")
+                started = True
             Catch ex As Exception
                 MsgBox(My.Resources.msWordRequired, vbCritical)
                 subError = True
@@ -180,8 +181,8 @@ Public Class Worksheet
             w.visible = True
 
         Catch ex As Exception
-            'Clean Up 
-            w.Quit(0)
+            'Clean Up: quit only the instance started here, not the user's running one
+            If started Then w.Quit(0)
             'Destroy the object to release ram 
             w = Nothing
             MsgBox(ex.Message, vbCritical)
