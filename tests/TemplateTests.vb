@@ -80,4 +80,34 @@ Public Class TemplateTests
         t.Close()
     End Sub
 
+    <Fact>
+    Sub TableDroppedOnATableOfItsKindGoesAfterIt()
+        StartMain()
+        AddTest(501, 3, "Push-ups", 0, "reps")
+        AddTest(502, 4, "Curl-ups", 0, "reps")
+        Dim t = OpenTemplate(" np TL3 501 * np TL3 502 * " & Chr(183) & "Mine`")
+        Dim target As Control = TableOf(t.Section0, "TL3")
+        Dim dragged As Control = TableOf(t.Section1, "TL3")
+        Member(t, "Test_MouseDown", dragged, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+        Member(t, "Table_DragDrop", target, New DragEventArgs(New DataObject("TL3"), 0, 2, 2, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.Same(t.Section0, dragged.Parent)
+        Assert.Equal(t.Section0.Controls.IndexOf(target) + 1, t.Section0.Controls.IndexOf(dragged))
+        t.Close()
+    End Sub
+
+    <Fact>
+    Sub ADragFromAnotherProgramMarksNothing()
+        StartMain()
+        AddTest(501, 3, "Push-ups", 0, "reps")
+        Dim t = OpenTemplate(" np TL3 501 * " & Chr(183) & "Mine`")
+        Dim table As Control = TableOf(t.Section0, "TL3")
+        For Each handler In {"Table_DragEnter", "Test_DragEnter", "Marker_DragEnter"}
+            Dim target As Control = If(handler = "Table_DragEnter", table, If(handler = "Test_DragEnter", table.Controls("501"), t.Marker0))
+            Dim color As Color = target.BackColor
+            Member(t, handler, target, New DragEventArgs(New DataObject("text"), 0, 2, 2, DragDropEffects.Copy, DragDropEffects.None))
+            Assert.Equal(color, target.BackColor)
+        Next
+        t.Close()
+    End Sub
+
 End Class

@@ -55,6 +55,8 @@ Public Class TestsFormTests
         Rate(f, f.R1Label, "61")
         Rate(f, f.R2Label, "62")
         MessagesShownBy(Sub() f.ButtonAgePlus.PerformClick(), "40")
+        f.M0TextBox.Text = "-"
+        Assert.Equal({"Invalid entry"}, MessagesShownBy(Sub() f.ValidateChildren()))
         f.M0TextBox.Text = "30" : f.M1TextBox.Text = "40" : f.F0TextBox.Text = "25"
         f.ValidateChildren()
         f.AgeTabs.SelectedIndex = 0
@@ -97,7 +99,7 @@ Public Class TestsFormTests
         Dim main As ZENROVIA.MainForm = StartMain()
         Dim f = OpenTest(Nothing, True)
         f.TextName.Text = "Stress"
-        f.TextQTotal.Text = "2"
+        f.TextQTotal.Text = "3"
         f.ValidateChildren()
         f.ButtonResponsePlus.PerformClick()
         f.ButtonResponsePlus.PerformClick()
@@ -109,12 +111,15 @@ Public Class TestsFormTests
         Save(f)
         Dim num = f.Tag
         Assert.Equal("points", Scalar("SELECT Units FROM Prop WHERE Num = " & num))
-        Assert.Equal("1a 0.0 0.0 |1b 0.0 0.0 |1c 3.0 0.0 Often|2a 0.0 0.0 |2b 0.0 2.0 ", Scalar("SELECT group_concat(QNum || Letter || ' ' || Male || ' ' || Female || ' ' || English, '|') FROM (SELECT * FROM Q ORDER BY QNum, Letter)"))
+        Assert.Equal("1a 0.0 0.0 |1b 0.0 0.0 |1c 3.0 0.0 Often|2a 0.0 0.0 |2b 0.0 2.0 |3a 0.0 0.0 |3b 0.0 0.0 ", Scalar("SELECT group_concat(QNum || Letter || ' ' || Male || ' ' || Female || ' ' || English, '|') FROM (SELECT * FROM Q ORDER BY QNum, Letter)"))
         f = OpenTest(CInt(num))
         Assert.True(f.GroupBoxQ.Visible)
-        Assert.Equal("2", f.TextQTotal.Text)
+        Assert.Equal("3", f.TextQTotal.Text)
         Assert.Equal("Often", f.GridQ.Rows(2).Cells(4).Value)
-        f.Close()
+        f.TextQTotal.Text = "1"
+        MessagesAnsweredOkBy(Sub() f.ValidateChildren())
+        Save(f)
+        Assert.Equal("1", Scalar("SELECT group_concat(DISTINCT QNum) FROM Q"))
         main.Close()
     End Sub
 
@@ -171,6 +176,11 @@ Public Class TestsFormTests
                                           End Sub)
         Assert.Equal("AverageRatings:([Push-ups]*2)", f.Formula0.Text)
         Assert.Equal("AverageRatings:([Push-ups]*1, [Sit-ups]*3)", f.Formula1.Text)
+        WithDialog(Of ZENROVIA.Composite)(Sub() Pick(f, "ContextMenuStripFunctions_ItemClicked", f.ContextMenuStripFunctions, f.AverageRatings),
+                                          Sub(d)
+                                              Assert.Equal({"2", "1", "3"}, {d.GridT(2, 1).Value, d.GridT(3, 1).Value, d.GridT(3, 2).Value})
+                                              d.ButtonCompositeCancel.PerformClick()
+                                          End Sub)
         f.TextName.Text = "Strength"
         Save(f)
         Assert.Equal("AverageRatings:([301]*1, [302]*3)", Scalar("SELECT Formula1 FROM Prop WHERE English = 'Strength'"))
@@ -223,7 +233,13 @@ Public Class TestsFormTests
         Member(f.M0TextBox, "OnKeyPress", letter)
         Assert.True(letter.Handled)
         Assert.False(f.IsDisposed)
-        f.Close()
+        f.Formula1.Text = ""
+        f.TextLow.Text = "1.2.3"
+        Assert.NotEmpty(MessagesShownBy(Sub() f.ButtonSave.PerformClick()))
+        Assert.False(f.IsDisposed)
+        f.TextLow.Text = "1"
+        Save(f)
+        Assert.Equal("4 4 1.0", Scalar("SELECT COUNT(*) || ' ' || MAX(Position) || ' ' || (SELECT Low FROM Prop WHERE English = 'Sit-ups') FROM Prop"))
         main.Close()
     End Sub
 

@@ -92,6 +92,27 @@ Public Class WordBuildTests
     End Sub
 
     <Fact>
+    Sub RatingTableFillsTheColumnsOfTheGivenRatings()
+        Dim main = StartWithTests()
+        Scalar("INSERT INTO Ratings VALUES (60, 0, 'Poor', 'Faible'), (62, 2, 'Good', 'Bon')")
+        Scalar("UPDATE Prop SET R0 = 60, R2 = 62 WHERE Num = 501")
+        main = StartMain(main.dataDir)
+        Dim table = Rows(Build(main, " npScores TR 501 * ", "CoverPage.doc"), 1)
+        Assert.Equal({"|Poor; ", "|Good; "}, table(0).Split(";"c).Skip(2).Take(2).Select(Function(c) c.Substring(c.IndexOf("|")) & "; "))
+        Assert.Equal(2, table(2).Split("■"c).Length - 1)
+    End Sub
+
+    <Fact>
+    Sub AnEditedTestLayoutLosesItsLastRowWhenFlagged()
+        Dim main = StartWithTests()
+        Dim layout = IO.Path.Combine(main.dataDir, "Template", "Test.dot")
+        Dim lines = IO.File.ReadAllLines(IO.Path.Combine(ZENROVIA.My.MyProject.Application.Info.DirectoryPath, "Test.dot")).ToList
+        lines.RemoveRange(lines.IndexOf("C 360|~comment") - 2, 3) ' the comment row: the rating rows end the table
+        IO.File.WriteAllLines(layout, lines)
+        Assert.DoesNotContain(Build(main, " npFirst 501 ", "CoverPage.doc"), Function(l) l.Contains("~n1"))
+    End Sub
+
+    <Fact>
     Sub ATakenBookmarkNameIsNumbered()
         Dim main = StartWithTests()
         Assert.Equal({"hr", "hr_1", "hr_2"}, Marks(Build(main, " npHeart hr hr hr ", "CoverPage.doc")).Where(Function(m) m.StartsWith("hr")))
