@@ -9,6 +9,7 @@ Partial Public Class Template
         Dim MenuBuild As New ContextMenuStrip
         MenuBuild.ShowImageMargin = False
         AddHandler MenuBuild.ItemClicked, AddressOf MenuBuild_ItemClicked
+        AddHandler MenuBuild.Closed, Sub() If Not MenuBuild.IsDisposed Then MenuBuild.BeginInvoke(New MethodInvoker(AddressOf MenuBuild.Dispose)) ' also when dismissed
         ' Name carries the bare template file name, while appendix entries carry a full path.
         MenuBuild.Items.Add("+ " & My.Resources.coverPage).Name = "CoverPage.doc"
         MenuBuild.Items.Add("+ " & My.Resources.clientHeader).Name = "ClientHeader.doc"

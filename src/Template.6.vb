@@ -9,7 +9,7 @@ Partial Public Class Template
     ''' exists.
     ''' </summary>
     Private Sub FILLTR(ByRef testnums() As String, ByVal colType As Boolean)
-        ' A failing statement is skipped and execution continues with the next one.
+        ' A failing statement shows its message and execution continues with the next one.
         On Error GoTo L1
         Dim ratings(5) As String
         Dim testnum As String
@@ -137,6 +137,7 @@ Partial Public Class Template
         End With
         Exit Sub
 L1:
+        MsgBox(Err.Description)
         Resume Next
     End Sub
 

@@ -153,6 +153,7 @@ errHandler:
         Dim cms As New ContextMenuStrip
         cms.ShowImageMargin = False
         AddHandler cms.ItemClicked, AddressOf MenuTables_ItemClicked
+        AddHandler cms.Closed, Sub() If Not cms.IsDisposed Then cms.BeginInvoke(New MethodInvoker(AddressOf cms.Dispose)) ' once its click is handled
 
         curControl = sender
         With cms.Items
