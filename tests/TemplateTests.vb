@@ -64,6 +64,16 @@ Public Class TemplateTests
         t.Close()
     End Sub
 
+    ''' <summary>Drags a control from another parent onto a target through the given drop handler; it
+    ''' must stand right after the target.</summary>
+    Private Sub AssertDropLandsAfter(ByVal t As ZENROVIA.Template, ByVal dragged As Control, ByVal target As Control, ByVal handler As String)
+        Member(t, "Test_MouseDown", dragged, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+        Member(t, handler, target, New DragEventArgs(New DataObject(dragged.Name), 0, 2, 2, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.Same(target.Parent, dragged.Parent)
+        Assert.Equal(target.Parent.Controls.IndexOf(target) + 1, target.Parent.Controls.IndexOf(dragged))
+        t.Close()
+    End Sub
+
     <Fact>
     Sub DropIntoAnotherParentInsertsAfterTheTarget()
         StartMain()
@@ -71,13 +81,7 @@ Public Class TemplateTests
         AddTest(502, 4, "Curl-ups", 0, "reps")
         AddTest(503, 5, "Grip", 0, "kg")
         Dim t = OpenTemplate(" np 501 502 " & Chr(183) & "Mine`")
-        Dim target As Control = t.Section0.Controls("501")
-        Dim dragged As Control = t.PanelTests.Controls("503")
-        Member(t, "Test_MouseDown", dragged, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
-        Member(t, "Test_DragDrop", target, New DragEventArgs(New DataObject("503"), 0, 2, 2, DragDropEffects.Move, DragDropEffects.Move))
-        Assert.Same(t.Section0, dragged.Parent)
-        Assert.Equal(t.Section0.Controls.IndexOf(target) + 1, t.Section0.Controls.IndexOf(dragged))
-        t.Close()
+        AssertDropLandsAfter(t, t.PanelTests.Controls("503"), t.Section0.Controls("501"), "Test_DragDrop")
     End Sub
 
     <Fact>
@@ -86,13 +90,7 @@ Public Class TemplateTests
         AddTest(501, 3, "Push-ups", 0, "reps")
         AddTest(502, 4, "Curl-ups", 0, "reps")
         Dim t = OpenTemplate(" np TL3 501 * np TL3 502 * " & Chr(183) & "Mine`")
-        Dim target As Control = TableOf(t.Section0, "TL3")
-        Dim dragged As Control = TableOf(t.Section1, "TL3")
-        Member(t, "Test_MouseDown", dragged, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
-        Member(t, "Table_DragDrop", target, New DragEventArgs(New DataObject("TL3"), 0, 2, 2, DragDropEffects.Move, DragDropEffects.Move))
-        Assert.Same(t.Section0, dragged.Parent)
-        Assert.Equal(t.Section0.Controls.IndexOf(target) + 1, t.Section0.Controls.IndexOf(dragged))
-        t.Close()
+        AssertDropLandsAfter(t, TableOf(t.Section1, "TL3"), TableOf(t.Section0, "TL3"), "Table_DragDrop")
     End Sub
 
     <Fact>
