@@ -167,10 +167,11 @@ Partial Public Class Tests
         Dim formulaStr0 = String.Empty
         Dim formulaStr1 = String.Empty
         Dim formDes As String
-        Dim yesNo As Boolean
+        Dim yesNo, failed As Boolean
 
-        ' A failing statement shows its message and ends the save; the form stays open, so the
-        ' entry can be corrected and saved again.
+        ' A failing statement shows its message and then resumes at the following statement, so
+        ' later steps still run; the form then stays open, so the entry can be corrected and saved
+        ' again.
         On Error GoTo errorHandler
 
         ' Set the header string
@@ -259,7 +260,6 @@ Partial Public Class Tests
                 .CommandText = "INSERT Prop (Num, Position, English, Language) Values (" + curTest.ToString + ", " + newPos.ToString + ", @Name, @Name)"
                 .Parameters.Add("@Name", SqlDbType.NVarChar, 100).Value = titleStr
                 .ExecuteNonQuery()
-                Tag = curTest.ToString ' the row exists now: saving again after a failure updates it
 
                 ' If using the normal test form and this test was once a questionnaire (Q has records with this test number), clear the Q table
             ElseIf Not GroupBoxQ.Visible AndAlso qTable IsNot Nothing Then
@@ -388,12 +388,14 @@ Partial Public Class Tests
         ' Set the tag so that the calling procedure can get the number of the test we saved to
         Tag = curTest.ToString
 
+        If failed Then Exit Sub
         Close()
         Exit Sub
 
 errorHandler:
         MsgBox(Err.Description)
-        Exit Sub
+        failed = True
+        Resume Next
 
     End Sub
 
