@@ -9,6 +9,13 @@ Public Class TemplateTests
         Return t
     End Function
 
+    ''' <summary>A saved layout whose first section holds a Score list of three columns with Push-ups.</summary>
+    Private Function OpenWithPushUpsTable() As ZENROVIA.Template
+        StartMain()
+        AddTest(501, 3, "Push-ups", 0, "reps")
+        Return OpenTemplate(" np TL3 501 * " & Chr(183) & "Mine`")
+    End Function
+
     Private Function Names(ByVal parent As Control) As String()
         Return parent.Controls.Cast(Of Control).Where(Function(c) IsNumeric(c.Name) AndAlso c.Enabled).Select(Function(c) c.Name).OrderBy(Function(n) n).ToArray
     End Function
@@ -52,9 +59,7 @@ Public Class TemplateTests
 
     <Fact>
     Sub FixedTextKindReturnsTheTableTestsToThePool()
-        StartMain()
-        AddTest(501, 3, "Push-ups", 0, "reps")
-        Dim t = OpenTemplate(" np TL3 501 * " & Chr(183) & "Mine`")
+        Dim t = OpenWithPushUpsTable()
         Dim table As GroupBox = TableOf(t.Section0, "TL3")
         Member(t, "curControl", table)
         Member(t, "MenuTables_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem With {.Name = "HW"}))
@@ -95,9 +100,7 @@ Public Class TemplateTests
 
     <Fact>
     Sub ADragFromAnotherProgramMarksNothing()
-        StartMain()
-        AddTest(501, 3, "Push-ups", 0, "reps")
-        Dim t = OpenTemplate(" np TL3 501 * " & Chr(183) & "Mine`")
+        Dim t = OpenWithPushUpsTable()
         Dim table As Control = TableOf(t.Section0, "TL3")
         For Each handler In {"Table_DragEnter", "Test_DragEnter", "Marker_DragEnter"}
             Dim target As Control = If(handler = "Table_DragEnter", table, If(handler = "Test_DragEnter", table.Controls("501"), t.Marker0))
