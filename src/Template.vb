@@ -187,6 +187,8 @@ Partial Public Class Template
     ''' </summary>
     Dim curCulture As String = System.Globalization.CultureInfo.CurrentCulture.ToString 'Current Culture Code i.e. en-US
 
+#Region " Windows Form Designer generated code "
+
     ''' <summary>
     ''' The field initializers above run before this body. The designer controls exist only after
     ''' InitializeComponent returns, so no control may be touched earlier.
@@ -210,5 +212,7 @@ Partial Public Class Template
             MyBase.Dispose(disposing)
         End Try
     End Sub
+
+#End Region
 
 End Class
