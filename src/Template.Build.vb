@@ -17,29 +17,29 @@ Partial Public Class Template
         If e.ClickedItem.Name.Length = 0 Then Exit Sub
         Call If(e.ClickedItem.OwnerItem, e.ClickedItem).Owner.Dispose() ' the whole Build menu, also from Append
 
-        Dim CellsCount, UnitsInd, DespairInd, ZeroInd, n1Ind, TPInd, num, rowsCount As Integer
+        Dim CellsCount, UnitsInd, DescriptionInd, ZeroInd, n1Ind, slot, num, wordIndex As Integer
         Dim language As String
         Dim ctrl As Control
         Dim trPosition As Single
         Dim tests As StringBuilder
         Dim Cmd As SqlCeCommand
-        Dim isNoGraph() As Boolean
-        Dim name, Title, startupDir, dataDir As String
+        Dim dropRow() As Boolean
+        Dim name, Title, startupDir, templateDir As String
 
         Title = MainForm.CleanTitle(TextTemplateName.Text.Trim)
         startupDir = My.Application.Info.DirectoryPath & "\"
-        dataDir = MainForm.dataDir & "Template"
+        templateDir = MainForm.dataDir & "Template"
 
         If e.ClickedItem.Name.EndsWith(".dot") Then
             Title = e.ClickedItem.Text.Trim
         ElseIf Title.Length = 0 Then
-            MsgBox(My.Resources.enterName, , Buttonbuild.Text)
+            MsgBox(My.Resources.enterName, , ButtonBuild.Text)
             TextTemplateName.BackColor = Color.Yellow
             TextTemplateName.Focus()
             Exit Sub
         End If
 
-        If Me.OpenWord(My.Computer.FileSystem.CombinePath(dataDir, "Test.dot"), Title & ".dot") Then Exit Sub
+        If Me.OpenWord(My.Computer.FileSystem.CombinePath(templateDir, "Test.dot"), Title & ".dot") Then Exit Sub
 
         w.visible = True
         w.screenupdating = True
@@ -54,7 +54,7 @@ Partial Public Class Template
             Me.curLanguage = "English"
         End If
         tests = New StringBuilder
-        ReDim isNoGraph(20)
+        ReDim dropRow(20)
 
         For Each curControl In PanelMain.Controls
             ' Each panel holds 3 fixed controls, and each group's inner tests count separately.
@@ -74,7 +74,7 @@ Partial Public Class Template
         For Each row In mainDoc.Range().Tables.Item(1).Rows
             With row.Cells(2).Range.Text
                 If .Contains("description") Then
-                    DespairInd = row.Index
+                    DescriptionInd = row.Index
 
                 ElseIf .Contains("~interpretation") Then
                     UnitsInd = row.Index
@@ -91,7 +91,7 @@ Partial Public Class Template
             End With
         Next
 
-        ReDim Preserve isNoGraph(mainDoc.Range().Tables.Item(1).Rows.Count)
+        ReDim Preserve dropRow(mainDoc.Range().Tables.Item(1).Rows.Count)
         mainDoc.Range.Delete()
 
         If e.ClickedItem.Name.EndsWith(".dot") Then
@@ -101,7 +101,7 @@ Partial Public Class Template
             name = e.ClickedItem.Name.Split("."c)(0)
             ' For example, "CoverPage.doc" becomes "CoverPageF.doc".
             If language = " F" Then name &= "F"
-            mainDoc.Range.InsertFile(My.Computer.FileSystem.CombinePath(dataDir, name & ".doc"))
+            mainDoc.Range.InsertFile(My.Computer.FileSystem.CombinePath(templateDir, name & ".doc"))
             If e.ClickedItem.Name.Equals("CoverPage.doc") Then mainDoc.PageSetup.DifferentFirstPageHeaderFooter = True
         End If
 
@@ -172,23 +172,23 @@ Partial Public Class Template
                     Select Case ctrl.Tag.Substring(0, 2)
                         Case "TL" : FillTL(name.Trim.Split(), ctrl.Tag.Substring(2, 1))
                         Case "TC" : FillTC(name.Trim.Split(), ctrl.Tag.Substring(2, 1))
-                        Case "TR" : FILLTR(name.Trim.Split(), True)
-                        Case "TS" : FILLTR(name.Trim.Split(), False)
+                        Case "TR" : FillTR(name.Trim.Split(), True)
+                        Case "TS" : FillTR(name.Trim.Split(), False)
                         Case "TP" : FillTP(name.Trim.Split(), ctrl.Tag.Substring(2, 1))
                         Case "HR", "HM"
 
-                            Dim Width As Single = IIf(ctrl.Tag = "hr", 0.9, 0.8)
-                            Dim CColumns As Integer = curTable.Columns.Count
+                            Dim baseWidth As Single = IIf(ctrl.Tag = "hr", 0.9, 0.8)
+                            Dim columnCount As Integer = curTable.Columns.Count
 
                             curRow = curTable.Rows.First
-                            For col = CColumns To 3 Step -1
+                            For col = columnCount To 3 Step -1
                                 With curRow.Cells.Item(col).Range.Words.Item(1)
-                                    If IsNumeric(.Text) Then Width = CInt(.Text) / 100
+                                    If IsNumeric(.Text) Then baseWidth = CInt(.Text) / 100
 
                                     ' Each column to the left is 5 points lower. With 5 columns
                                     ' and a width of 0.9, columns 5, 4 and 3 become 90%, 85% and
                                     ' 80%. A numeric cell resets the base width.
-                                    .Text = Format(Width - ((CColumns - col) * 0.05), "0%")
+                                    .Text = Format(baseWidth - ((columnCount - col) * 0.05), "0%")
                                 End With
                             Next
 
@@ -214,7 +214,7 @@ Partial Public Class Template
                     With mainDoc.Range
                         .Find.ClearFormatting()
                         .InsertParagraphAfter()
-                        .Paragraphs.Last.Range.InsertFile(dataDir & "\" & name & ".dot")
+                        .Paragraphs.Last.Range.InsertFile(templateDir & "\" & name & ".dot")
                         CellsCount = .Tables.Count
                         curTable = .Tables.Item(CellsCount)
                     End With
@@ -224,66 +224,66 @@ Partial Public Class Template
                         AddBookmark(name & "_" & MainForm.rP.Item(0) & "_Table", curTable.Range)
                     Else
                         curTable.Range.Find.Execute("units", , , , , , , , , MainForm.rP.Item(5).ToString, 2)
-                        If MainForm.rP.Item(curLanguage & "Des").ToString.Length > 0 Then curTable.Cell(DespairInd, 2).Range.Text = MainForm.rP.Item(curLanguage & "Des")
+                        If MainForm.rP.Item(curLanguage & "Des").ToString.Length > 0 Then curTable.Cell(DescriptionInd, 2).Range.Text = MainForm.rP.Item(curLanguage & "Des")
 
                         ' Flags mark template rows to drop when the test has no description, no
                         ' units text or no ratings. The zero row and the three rows ending at n1
                         ' go together.
-                        isNoGraph(DespairInd) = (MainForm.rP.Item(curLanguage & "Des").ToString.Length = 0)
-                        isNoGraph(UnitsInd) = (MainForm.rP.Item(curLanguage & "0").ToString.Length = 0)
-                        isNoGraph(ZeroInd) = MainForm.rP.IsDBNull(12)
-                        isNoGraph(n1Ind) = isNoGraph(ZeroInd)
-                        isNoGraph(n1Ind - 1) = isNoGraph(ZeroInd)
-                        isNoGraph(n1Ind - 2) = isNoGraph(ZeroInd)
+                        dropRow(DescriptionInd) = (MainForm.rP.Item(curLanguage & "Des").ToString.Length = 0)
+                        dropRow(UnitsInd) = (MainForm.rP.Item(curLanguage & "0").ToString.Length = 0)
+                        dropRow(ZeroInd) = MainForm.rP.IsDBNull(12)
+                        dropRow(n1Ind) = dropRow(ZeroInd)
+                        dropRow(n1Ind - 1) = dropRow(ZeroInd)
+                        dropRow(n1Ind - 2) = dropRow(ZeroInd)
 
                         If Not MainForm.rP.IsDBNull(12) Then
 
                             curRow = curTable.Rows(ZeroInd)
                             num = 4
                             ' Rating slots run from 4 down to 0 so that deleting words never
-                            ' shifts the word positions of slots still to be handled. Slot TPInd
-                            ' reads column 12+TPInd; in the zero row its label is word 2*(TPInd+1)
+                            ' shifts the word positions of slots still to be handled. A slot
+                            ' reads column 12+slot; in the zero row its label is word 2*(slot+1)
                             ' and its coloured marker is the word before. For example, slot 2 uses
                             ' words 6 and 5.
-                            For TPInd = 4 To 0 Step -1
+                            For slot = 4 To 0 Step -1
 
-                                rowsCount = ((TPInd + 1) * 2)
+                                wordIndex = ((slot + 1) * 2)
 
                                 ' A slot whose rating is null or not found in rRatings is removed
                                 ' just like an empty one.
-                                If Not MainForm.rP.IsDBNull(TPInd + 12) AndAlso (MainForm.rRatings.Seek(DbSeekOptions.FirstEqual, MainForm.rP.Item(TPInd + 12))) Then
+                                If Not MainForm.rP.IsDBNull(slot + 12) AndAlso (MainForm.rRatings.Seek(DbSeekOptions.FirstEqual, MainForm.rP.Item(slot + 12))) Then
                                     MainForm.rRatings.Read()
-                                    curRow.Cells(2).Range.Words(rowsCount).Text = Chr(160) & MainForm.rRatings.Item(curLanguage) & Chr(160) & Chr(160) & Chr(160) & Chr(160)
-                                    curRow.Cells(2).Range.Words(rowsCount - 1).Font.Color = MainForm.colors(CInt(MainForm.rRatings.Item(1)))
+                                    curRow.Cells(2).Range.Words(wordIndex).Text = Chr(160) & MainForm.rRatings.Item(curLanguage) & Chr(160) & Chr(160) & Chr(160) & Chr(160)
+                                    curRow.Cells(2).Range.Words(wordIndex - 1).Font.Color = MainForm.colors(CInt(MainForm.rRatings.Item(1)))
 
-                                    curTable.Rows(n1Ind - 2).Cells(2).Range.Words(TPInd + 1).Shading.BackgroundPatternColor = MainForm.colors(CInt(MainForm.rRatings.Item(1)))
+                                    curTable.Rows(n1Ind - 2).Cells(2).Range.Words(slot + 1).Shading.BackgroundPatternColor = MainForm.colors(CInt(MainForm.rRatings.Item(1)))
 
                                     Continue For
                                 End If
                                 ' num starts at 4 and drops by one for each removed slot.
                                 num -= 1
 
-                                curRow.Cells(2).Range.Words(rowsCount).Delete()
-                                curRow.Cells(2).Range.Words(rowsCount - 1).Delete()
+                                curRow.Cells(2).Range.Words(wordIndex).Delete()
+                                curRow.Cells(2).Range.Words(wordIndex - 1).Delete()
 
                                 'Delete Cell with TP and Text of TP
                                 With curTable.Rows(n1Ind - 2)
-                                    .Cells(2).Range.Words(TPInd + 1).Delete()
-                                    .Cells(2).Range.Paragraphs(1).TabStops(TPInd).Clear()
+                                    .Cells(2).Range.Words(slot + 1).Delete()
+                                    .Cells(2).Range.Paragraphs(1).TabStops(slot).Clear()
                                 End With
 
                                 With curTable.Rows(n1Ind - 1)
-                                    .Cells(2).Range.Words(rowsCount - 2).Delete()
-                                    .Cells(2).Range.Words(rowsCount - 3).Delete()
-                                    .Cells(2).Range.Paragraphs(1).TabStops(TPInd).Clear()
+                                    .Cells(2).Range.Words(wordIndex - 2).Delete()
+                                    .Cells(2).Range.Words(wordIndex - 3).Delete()
+                                    .Cells(2).Range.Paragraphs(1).TabStops(slot).Clear()
                                 End With
 
                                 'Delete Cell with text of TP
                                 With curTable.Rows(n1Ind)
-                                    .Cells(2).Range.Find.Execute("~n" & TPInd.ToString, , , , , , , , , String.Empty, 2)
-                                    rowsCount = .Cells(2).Range.Words.Count - 3
-                                    .Cells(2).Range.Words(rowsCount).Delete()
-                                    .Cells(2).Range.Paragraphs(1).TabStops(TPInd).Clear()
+                                    .Cells(2).Range.Find.Execute("~n" & slot.ToString, , , , , , , , , String.Empty, 2)
+                                    wordIndex = .Cells(2).Range.Words.Count - 3
+                                    .Cells(2).Range.Words(wordIndex).Delete()
+                                    .Cells(2).Range.Paragraphs(1).TabStops(slot).Clear()
                                 End With
                             Next
 
@@ -299,8 +299,8 @@ Partial Public Class Template
 
                         ' Rows are deleted from the bottom up so lower indexes stay valid. Index 0
                         ' is never a Word row.
-                        For rowIndex = isNoGraph.Length - 1 To 1 Step -1
-                            If isNoGraph(rowIndex) AndAlso rowIndex <= curTable.Rows.Count Then curTable.Rows(rowIndex).Delete()
+                        For rowIndex = dropRow.Length - 1 To 1 Step -1
+                            If dropRow(rowIndex) AndAlso rowIndex <= curTable.Rows.Count Then curTable.Rows(rowIndex).Delete()
                         Next
                         AddBookmark("Test_" & MainForm.rP.Item(0) & "_Table", curTable.Range)
                         If MainForm.rP.Item(0) = 166 Then CHDRiskDetails(startupDir, language)

@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Partial Public Class Template
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonBuild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonbuild.Click
+    Private Sub ButtonBuild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuild.Click
         ' The menu is rebuilt on each click, so the appendix list matches the folder's current
         ' contents.
         Dim MenuBuild As New ContextMenuStrip

@@ -63,7 +63,7 @@ Partial Class Template
         Me.PanelTests = New System.Windows.Forms.Panel
         Me.TS = New System.Windows.Forms.Label
         Me.ButtonEdit = New System.Windows.Forms.Label
-        Me.Buttonbuild = New System.Windows.Forms.Label
+        Me.ButtonBuild = New System.Windows.Forms.Label
         Me.PanelMain = New System.Windows.Forms.Panel
         Me.Section9 = New System.Windows.Forms.Panel
         Me.Marker9 = New System.Windows.Forms.Label
@@ -497,14 +497,14 @@ Partial Class Template
         Me.ButtonEdit.Name = "ButtonEdit"
         Me.ButtonEdit.Tag = ""
         '
-        'Buttonbuild
+        'ButtonBuild
         '
-        resources.ApplyResources(Me.Buttonbuild, "Buttonbuild")
-        Me.Buttonbuild.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.Buttonbuild.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Buttonbuild.Image = My.Resources.Resources.word
-        Me.Buttonbuild.Name = "Buttonbuild"
-        Me.Buttonbuild.Tag = ""
+        resources.ApplyResources(Me.ButtonBuild, "ButtonBuild")
+        Me.ButtonBuild.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ButtonBuild.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ButtonBuild.Image = My.Resources.Resources.word
+        Me.ButtonBuild.Name = "ButtonBuild"
+        Me.ButtonBuild.Tag = ""
         '
         'PanelMain
         '
@@ -1164,7 +1164,7 @@ Partial Class Template
         Me.Controls.Add(Me.Label63)
         Me.Controls.Add(Me.LabelRatingLab1)
         Me.Controls.Add(Me.ButtonEdit)
-        Me.Controls.Add(Me.Buttonbuild)
+        Me.Controls.Add(Me.ButtonBuild)
         Me.Controls.Add(Me.TS)
         Me.Controls.Add(Me.TP)
         Me.Controls.Add(Me.TL)

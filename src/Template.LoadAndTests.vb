@@ -76,11 +76,11 @@ err_handler:
 		Me.Height = MainForm.Height - 60
 		Me.Top = MainForm.Top + 30
 
-		Dim l, s, tests As String
+		Dim defaultLayout, s, tests As String
 		Dim isCustomized As Boolean
 		tests = String.Empty
 
-		l = "np 172 " & _
+		defaultLayout = "np 172 " & _
 			"TS 39 40 79 80 81 82 148 83 149 84 85 102 103 104 105 106 110 111 112 113 121 122 123 124 125 126 146 147 166 * " & _
 			"an " & _
 			"np 2 3 " & _
@@ -97,26 +97,25 @@ err_handler:
 			"np 130 131 132 133 134 135 136 137 139 141 173 150 151 142 143 144 145 146 147 " & _
 			"np 153 154 155 156 157 158 159 160 161 162 163 164 165 166 169"
 
-		Dim s1 As String = Me.Tag.ToString()
-		Dim sa() As String = s1.Split(Chr(183))
+		Dim tokens() As String = Me.Tag.ToString().Split(Chr(183))
 
-		If sa.Length > 1 Then
+		If tokens.Length > 1 Then
 			' A trailing backtick marks a saved layout, held before the Chr(183). Prefixing "np"
 			' makes its first token open a section. Otherwise the second part is the template name
 			' and the default layout is used.
-			If sa(1).EndsWith("`") Then
+			If tokens(1).EndsWith("`") Then
 				isCustomized = True
-				If Not sa(0).StartsWith("np") Then sa(0) = "np " & sa(0)
-				sa = sa(0).Split()
+				If Not tokens(0).StartsWith("np") Then tokens(0) = "np " & tokens(0)
+				tokens = tokens(0).Split()
 			Else
-				TextTemplateName.Text = sa(1).Trim
-				sa = l.Split()
+				TextTemplateName.Text = tokens(1).Trim
+				tokens = defaultLayout.Split()
 			End If
 		Else
-			sa = l.Split()
+			tokens = defaultLayout.Split()
 		End If
 
-		For Each s In sa
+		For Each s In tokens
 			s = s.Trim()
 			If s.Length = 0 Then Continue For
 
@@ -211,7 +210,7 @@ err_handler:
 	End Sub
 
 	Private Sub Template_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-		Dim assembly As String = My.Application.Info.DirectoryPath
+		Dim startupDir As String = My.Application.Info.DirectoryPath
 		Dim file As String
 
 		With My.Computer.FileSystem
@@ -222,27 +221,27 @@ err_handler:
 			' Starter files are copied only when missing, so files already in the data folder are
 			' kept.
 			If Not .FileExists(file) Then
-				.CopyFile(.CombinePath(assembly, "CoverPage" & f & ".doc"), file)
+				.CopyFile(.CombinePath(startupDir, "CoverPage" & f & ".doc"), file)
 			End If
 
 			file = .CombinePath(MainForm.dataDir & "Template", "ClientHeader" & f & ".doc")
 			If Not .FileExists(file) Then
-				.CopyFile(.CombinePath(assembly, "ClientHeader.doc"), file)
+				.CopyFile(.CombinePath(startupDir, "ClientHeader.doc"), file)
 			End If
 
 			file = .CombinePath(MainForm.dataDir & "Template", "Test.dot")
 			If Not .FileExists(file) Then
-				.CopyFile(.CombinePath(assembly, "Test.dot"), file)
+				.CopyFile(.CombinePath(startupDir, "Test.dot"), file)
 			End If
 
 			file = .CombinePath(MainForm.dataDir & "Template", "Question.dot")
 			If Not .FileExists(file) Then
-				.CopyFile(.CombinePath(assembly, "Question.dot"), file)
+				.CopyFile(.CombinePath(startupDir, "Question.dot"), file)
 			End If
 
 			file = .CombinePath(MainForm.dataDir & "Template", "Observation.dot")
 			If Not .FileExists(file) Then
-				.CopyFile(.CombinePath(assembly, "Observation.dot"), file)
+				.CopyFile(.CombinePath(startupDir, "Observation.dot"), file)
 			End If
 		End With
 	End Sub

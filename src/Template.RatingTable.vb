@@ -8,12 +8,12 @@ Partial Public Class Template
     ''' into header row 1, each rating column spans two cells in row 3, and a second header row
     ''' exists.
     ''' </summary>
-    Private Sub FILLTR(ByRef testnums() As String, ByVal colType As Boolean)
+    Private Sub FillTR(ByRef testnums() As String, ByVal colType As Boolean)
         ' A failing statement shows its message and execution continues with the next one.
         On Error GoTo L1
         Dim ratings(5) As String
         Dim testnum As String
-        Dim sercont As Boolean
+        Dim rowFilled As Boolean
         Dim i, j, a As Integer
         Dim freeWidth As Single
 
@@ -29,7 +29,7 @@ Partial Public Class Template
                                     If MainForm.rRatings.Read Then
                                         ' Each distinct rating label is collected once per column,
                                         ' one per line.
-                                        If String.IsNullOrEmpty(ratings(i)) OrElse Not ratings(i).ToString().Contains(CStr(MainForm.rRatings(curLanguage))) Then ratings(i) += MainForm.rRatings(curLanguage) & vbCrLf
+                                        If String.IsNullOrEmpty(ratings(i)) OrElse Not ratings(i).Contains(CStr(MainForm.rRatings(curLanguage))) Then ratings(i) += MainForm.rRatings(curLanguage) & vbCrLf
                                     End If
                                 End If
                             End If
@@ -96,12 +96,12 @@ Partial Public Class Template
 
                 If MainForm.rP.Seek(DbSeekOptions.FirstEqual, MainForm.PanelTests.Controls.IndexOfKey(testnum) + 1) = True Then
                     If MainForm.rP.Read Then
-                        If sercont = True Then
+                        If rowFilled = True Then
                             curRange.SetRange(curTable.Range.End, curTable.Range.End)
                             curRange.Paste()
                             curRow = .Last
                         Else
-                            sercont = True
+                            rowFilled = True
                         End If
 
                         curRange = curRow.Cells(1).Range

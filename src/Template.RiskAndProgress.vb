@@ -6,7 +6,7 @@ Partial Public Class Template
     Inherits System.Windows.Forms.Form
 
     Private Sub CHDRiskDetails(ByRef templateDir As String, ByRef LanguageLetter As String)
-        Dim ss As Boolean = False
+        Dim conventionalUnits As Boolean = False
         Dim metricSystem As Boolean = False
 
         ' Only two levels of controls are searched. If neither "153" nor "154" turns up, no risk
@@ -16,7 +16,7 @@ Partial Public Class Template
                 metricSystem = True
                 Exit For
             ElseIf c1.Name.Equals("154") Then
-                ss = True
+                conventionalUnits = True
                 Exit For
             Else
                 If c1.Controls.Count > 0 Then
@@ -25,7 +25,7 @@ Partial Public Class Template
                             metricSystem = True
                             Exit For
                         ElseIf c2.Name.Equals("154") Then
-                            ss = True
+                            conventionalUnits = True
                             Exit For
                         End If
                     Next
@@ -33,11 +33,11 @@ Partial Public Class Template
             End If
         Next
 
-        Dim formArray As String
+        Dim bookmarkName As String
         If metricSystem Then
-            formArray = "CHD_166_Table_153_155_53_167_168_mm"
-        ElseIf ss Then
-            formArray = "CHD_166_Table_154_156_53_167_168_mg"
+            bookmarkName = "CHD_166_Table_153_155_53_167_168_mm"
+        ElseIf conventionalUnits Then
+            bookmarkName = "CHD_166_Table_154_156_53_167_168_mg"
         Else
             Exit Sub
         End If
@@ -53,7 +53,7 @@ Partial Public Class Template
         End With
 
         'Create a bookmark around the CHD Risk table
-        AddBookmark(formArray, curTable.Range)
+        AddBookmark(bookmarkName, curTable.Range)
 
         ' The template holds the metric thresholds, so conventional units are swapped in one value
         ' at a time, e.g. 5.20 mmol/L becomes 200 mg/dL. Replace mode 1 changes only the first
@@ -82,7 +82,7 @@ Partial Public Class Template
         curRow.Range.Copy()
 
 
-        Dim bFirst As Boolean
+        Dim rowFilled As Boolean
         For Each tn As String In testnums
             ' Test "0" is weight and needs no record. Any other test whose seek or read fails is
             ' skipped without using a row.
@@ -94,21 +94,21 @@ Partial Public Class Template
                 If Not MainForm.rP.Read() Then Continue For
             End If
 
-            If bFirst Then
+            If rowFilled Then
                 curRange = curRow.Range
                 curRange.Collapse(0)
                 curRange.Paste()
                 curRow = curTable.Rows.Last
             Else
-                bFirst = True
+                rowFilled = True
             End If
 
             If tn.Equals("0") Then
-                curRow.Range.Find.Execute(("Name"), , , , , , , , , My.Resources.weight, 1)
-                curRow.Range.Find.Execute(("units"), , , , , , , , , IIf(My.Settings.MetricUnits, "kgs", "lbs"), 1)
+                curRow.Range.Find.Execute("Name", , , , , , , , , My.Resources.weight, 1)
+                curRow.Range.Find.Execute("units", , , , , , , , , IIf(My.Settings.MetricUnits, "kgs", "lbs"), 1)
             Else
-                curRow.Range.Find.Execute(("Name"), , , , , , , , , MainForm.rP(curLanguage).ToString, 1)
-                curRow.Range.Find.Execute(("units"), , , , , , , , , MainForm.rP(5).ToString, 1)
+                curRow.Range.Find.Execute("Name", , , , , , , , , MainForm.rP(curLanguage).ToString, 1)
+                curRow.Range.Find.Execute("units", , , , , , , , , MainForm.rP(5).ToString, 1)
             End If
 
 
@@ -125,7 +125,7 @@ Partial Public Class Template
     ''' not be opened.
     ''' </summary>
     Private Function OpenWord(ByRef doc As String, ByRef title As String) As Boolean
-        Dim nRtnFlag, started As Boolean
+        Dim failed, started As Boolean
         'Check if there is a word document open with name(title)"
         'close the document if any
         Try
@@ -166,9 +166,9 @@ Partial Public Class Template
             If started Then w.Quit(0)
             w = Nothing
             MsgBox(ex.Message, vbCritical)
-            nRtnFlag = True
+            failed = True
         End Try
 
-        Return nRtnFlag
+        Return failed
     End Function
 End Class

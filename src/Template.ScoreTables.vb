@@ -20,7 +20,7 @@ Partial Public Class Template
 
                 .Add(bookmark & "_" & bookmarkCount.ToString, bRange)
             Else
-                .Add("" & bookmark & "", bRange)
+                .Add(bookmark, bRange)
             End If
         End With
     End Sub
@@ -72,25 +72,25 @@ Partial Public Class Template
     Private Sub FillTC(ByRef testnums() As String, ByVal curCount As Integer)
         Dim i As Integer
         Dim k As Integer
-        Dim w As Single, tl As Single
+        Dim colWidth As Single, totalWidth As Single
         Dim tblCols As Object
         Dim tName As String
         tblCols = curTable.Columns
         ' Total width is taken before extra columns are removed, so the kept columns share the
         ' full original width.
         For k = 2 To tblCols.Count
-            tl = tl + tblCols.Item(k).PreferredWidth
+            totalWidth = totalWidth + tblCols.Item(k).PreferredWidth
         Next
         Do While tblCols.Count > curCount + 2
             tblCols.Last.Delete()
         Loop
         ' Choose covers 4 to 11 columns (curCount 2 to 9); with curCount 3 there are 5 columns,
         ' column 2 gets 0.5 of the total and columns 3 to 5 split the rest.
-        tblCols.Item(2).Width = tl * Choose(tblCols.Count - 3, 0.55, 0.5, 0.45, 0.4, 0.35, 0.3, 0.25, 0.2)
+        tblCols.Item(2).Width = totalWidth * Choose(tblCols.Count - 3, 0.55, 0.5, 0.45, 0.4, 0.35, 0.3, 0.25, 0.2)
         'Dreifa rest á hina dálkana
-        w = (tl - tblCols.Item(2).Width) / (tblCols.Count - 2)
+        colWidth = (totalWidth - tblCols.Item(2).Width) / (tblCols.Count - 2)
         For k = 3 To tblCols.Count
-            tblCols.Item(k).Width = w
+            tblCols.Item(k).Width = colWidth
         Next
         tblCols = Nothing
         'Fylla á dálk

@@ -6,41 +6,41 @@ Partial Public Class Template
 #Region "General"
     Private Sub AddTable(ByRef tableName As String)
         On Error GoTo errHandler
-        Dim sub0type As String
-        Dim tText As String = String.Empty
+        Dim legendName As String
+        Dim subItemText As String = String.Empty
         Dim gb As New GroupBox
 
         ' The first two letters pick the legend label for colour and caption. "HM" has no label of
         ' its own and borrows "HR".
-        sub0type = tableName.Substring(0, 2).ToUpper
+        legendName = tableName.Substring(0, 2).ToUpper
         Select Case tableName
             Case "AN"
-                tText = LabelDear.Text & Space(5) & LabelYourAppraisal.Text
+                subItemText = LabelDear.Text & Space(5) & LabelYourAppraisal.Text
             Case "HW"
-                tText = My.Resources.height & ", " & My.Resources.weight & ", " & My.Resources.bmi & ", " & My.Resources.so5s
+                subItemText = My.Resources.height & ", " & My.Resources.weight & ", " & My.Resources.bmi & ", " & My.Resources.so5s
             Case "HR"
-                tText = My.Resources.hrReserveFormula
+                subItemText = My.Resources.hrReserveFormula
             Case "HM"
-                tText = My.Resources.hrMaximumFormula
-                sub0type = "HR"
+                subItemText = My.Resources.hrMaximumFormula
+                legendName = "HR"
         End Select
 
         With gb
-            If tText.Length > 0 Then
-                .Controls.Add(AddTableSubItem(tText))
+            If subItemText.Length > 0 Then
+                .Controls.Add(AddTableSubItem(subItemText))
             End If
             ' The full menu item name is kept as the Tag. Later clicks and drops read the table
             ' type from it.
             .Tag = tableName
             .Padding = New Padding(0, 3, 0, 1)
             .BackColor = Color.Transparent
-            .ForeColor = Me.Controls(sub0type).ForeColor
-            .Text = Me.Controls(sub0type).Text
+            .ForeColor = Me.Controls(legendName).ForeColor
+            .Text = Me.Controls(legendName).Text
             If tableName.Length > 2 Then
-                Dim strColumn As String = tableName.Substring(2)
+                Dim suffix As String = tableName.Substring(2)
                 ' The rest of the name is a column count ("TC5") or a marker such as "+" or "-",
                 ' shown as it is.
-                .Text &= "  (" & IIf(IsNumeric(strColumn), strColumn & Space(1) & My.Resources.columns, strColumn) & ")"
+                .Text &= "  (" & IIf(IsNumeric(suffix), suffix & Space(1) & My.Resources.columns, suffix) & ")"
             End If
             .Dock = DockStyle.Top
             .AllowDrop = True
@@ -74,25 +74,25 @@ errHandler:
     End Sub
 
     Private Sub Table_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
-        Dim tmptes As System.Windows.Forms.Panel
-        Dim tmppan As System.Windows.Forms.Panel
-        Dim tmppos As Integer
+        Dim targetPanel As System.Windows.Forms.Panel
+        Dim dragPanel As System.Windows.Forms.Panel
+        Dim lineY As Integer
         e.Effect = DragDropEffects.Move
         If dragControl IsNot Nothing AndAlso sender IsNot dragControl Then
             If dragControl.Name.StartsWith("Marker") Then
                 Exit Sub
             End If
             If TypeOf dragControl Is GroupBox Then
-                tmppan = dragControl.Parent
-                tmptes = sender.Parent
+                dragPanel = dragControl.Parent
+                targetPanel = sender.Parent
                 ' A higher index docks earlier, so the dragged table sits above the sender in the
                 ' same panel. Its line goes at the sender's bottom edge, otherwise at the top
-                ' (tmppos stays 0).
-                If tmppan Is tmptes AndAlso tmppan.Controls.IndexOf(dragControl) > tmppan.Controls.IndexOf(sender) Then
-                    tmppos = sender.Height - 1
+                ' (lineY stays 0).
+                If dragPanel Is targetPanel AndAlso dragPanel.Controls.IndexOf(dragControl) > dragPanel.Controls.IndexOf(sender) Then
+                    lineY = sender.Height - 1
                 End If
                 Using g As Graphics = sender.CreateGraphics
-                    g.DrawLine(Pens.Blue, 0, tmppos, sender.width, tmppos)
+                    g.DrawLine(Pens.Blue, 0, lineY, sender.width, lineY)
                 End Using
             ElseIf sender.Tag.ToString.StartsWith("T") AndAlso dragControl.Parent IsNot sender Then
                 sender.BackColor = Color.Yellow
@@ -195,13 +195,13 @@ errHandler:
     End Sub
 
     Private Sub SetTableMenuItems(ByRef t As ToolStripMenuItem, ByVal name As String, ByVal count As Integer)
-        Dim c1 As Integer = 2
+        Dim first As Integer = 2
         If name.Equals("TL") Then
-            c1 = 1
+            first = 1
         End If
         ' A loop from 2 to 0 adds nothing, so types given count 0 get no column choices. TL starts
         ' at 1.
-        For c As Integer = c1 To count
+        For c As Integer = first To count
             t.DropDownItems.Add(c.ToString & Space(1) & My.Resources.columns).Name = name & c.ToString
         Next
         If name.Equals("TP") Then
@@ -225,8 +225,8 @@ errHandler:
 
     Private Sub MenuTables_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
         On Error GoTo errHandler
-        Dim tt As Integer
-        Dim tf As Boolean
+        Dim minHeight As Integer
+        Dim wasTestTable As Boolean
         Dim tname As String = e.ClickedItem.Name
 
         ' Headers, separators and unnamed parent items have no Name, so clicks on them are
@@ -234,12 +234,12 @@ errHandler:
         If tname.Length = 0 Then
             Exit Sub
         ElseIf tname.Equals("Fold") Then
-            tt = CInt(IIf(TypeOf curControl Is Panel, 50, 40))
+            minHeight = CInt(IIf(TypeOf curControl Is Panel, 50, 40))
             With curControl
                 ' A MinimumSize height of 0 marks a folded control. Folding shrinks it to a single
                 ' text-box height.
                 If .MinimumSize.Height = 0 Then
-                    .MinimumSize = New Size(0, tt)
+                    .MinimumSize = New Size(0, minHeight)
                     .AutoSize = True
                 Else
                     .AutoSize = False
@@ -250,10 +250,11 @@ errHandler:
         ElseIf TypeOf curControl Is Panel Then
             AddTable(tname)
         Else
-            ' tf reflects the type before the change, because Tag is only updated at the end.
-            tf = curControl.Tag.StartsWith("T")
+            ' wasTestTable reflects the type before the change, because Tag is only updated at the
+            ' end.
+            wasTestTable = curControl.Tag.StartsWith("T")
             If tname.Equals("Delete") Then
-                If tf Then
+                If wasTestTable Then
                     ' Tests go back to the pool before the box is removed, so they are not lost
                     ' with it.
                     While curControl.Controls.Count > 0
@@ -262,41 +263,41 @@ errHandler:
                 End If
                 curControl.Parent.Controls.Remove(curControl)
             Else
-                If Not tf Then
+                If Not wasTestTable Then
                     ' Only non-test contents are discarded. Tests survive a switch between test
                     ' table types.
                     curControl.Controls.Clear()
                 End If
-                Dim tName2 As String
-                Dim sub0Default As Label = Nothing
-                Dim sub0type As String = tname.Substring(0, 2)
+                Dim suffix As String
+                Dim subItem As Label = Nothing
+                Dim legendName As String = tname.Substring(0, 2)
                 Select Case tname
                     Case "AN"
-                        sub0Default = AddTableSubItem(LabelDear.Text & Space(5) & LabelYourAppraisal.Text)
+                        subItem = AddTableSubItem(LabelDear.Text & Space(5) & LabelYourAppraisal.Text)
                     Case "HW"
-                        sub0Default = AddTableSubItem(My.Resources.height & ", " & My.Resources.weight & ", " & My.Resources.bmi & ", " & My.Resources.so5s)
+                        subItem = AddTableSubItem(My.Resources.height & ", " & My.Resources.weight & ", " & My.Resources.bmi & ", " & My.Resources.so5s)
                     Case "HR"
-                        sub0Default = AddTableSubItem(My.Resources.hrReserveFormula)
+                        subItem = AddTableSubItem(My.Resources.hrReserveFormula)
                     Case "HM"
-                        sub0Default = AddTableSubItem(My.Resources.hrMaximumFormula)
-                        sub0type = "HR"
+                        subItem = AddTableSubItem(My.Resources.hrMaximumFormula)
+                        legendName = "HR"
                 End Select
                 With curControl
-                    .Text = Me.Controls(sub0type).Text
+                    .Text = Me.Controls(legendName).Text
                     If tname.Length > 2 Then
-                        tName2 = tname.Substring(2)
-                        .Text &= "  (" & IIf(IsNumeric(tName2), tName2 & Space(1) & My.Resources.columns, tName2) & ")"
+                        suffix = tname.Substring(2)
+                        .Text &= "  (" & IIf(IsNumeric(suffix), suffix & Space(1) & My.Resources.columns, suffix) & ")"
                     End If
-                    .ForeColor = Me.Controls(sub0type).ForeColor
-                    If sub0Default IsNot Nothing Then
+                    .ForeColor = Me.Controls(legendName).ForeColor
+                    If subItem IsNot Nothing Then
                         ' Switching a test table to a fixed-text type returns its tests to the
                         ' pool first.
-                        If tf Then
+                        If wasTestTable Then
                             While .Controls.Count > 0
                                 PanelTestsAdd(.Controls(0))
                             End While
                         End If
-                        .Controls.Add(sub0Default)
+                        .Controls.Add(subItem)
                     End If
                     .Tag = tname
                 End With
@@ -329,18 +330,18 @@ errHandler:
     Private Sub ButtonEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonEdit.Click
         Dim m As ToolStripMenuItem
         Dim cms As New ContextMenuStrip
-        Dim LanFile As String = String.Empty
+        Dim languageSuffix As String = String.Empty
         ' With this language setting, the cover page and client header are opened from their "F"
         ' file variants.
-        If MainForm.curLanguage.Equals("Language") Then LanFile = "F"
+        If MainForm.curLanguage.Equals("Language") Then languageSuffix = "F"
         cms.ShowImageMargin = False
-        DirectCast(cms, ContextMenuStrip).Tag = sender
+        cms.Tag = sender
         AddHandler cms.ItemClicked, AddressOf MenuTemplates_ItemClicked
         With cms.Items
             ' Each item's Name is the file name that the click handlers combine with the template
             ' folder.
-            .Add(My.Resources.coverPage).Name = "CoverPage" & LanFile & ".doc"
-            .Add(My.Resources.clientHeader).Name = "ClientHeader" & LanFile & ".doc"
+            .Add(My.Resources.coverPage).Name = "CoverPage" & languageSuffix & ".doc"
+            .Add(My.Resources.clientHeader).Name = "ClientHeader" & languageSuffix & ".doc"
             .Add("-")
             .Add(My.Resources.testLayout).Name = "Test.dot"
             .Add(My.Resources.questionLayout).Name = "Question.dot"
@@ -352,8 +353,8 @@ errHandler:
         End With
         AddHandler m.DropDownItemClicked, AddressOf MenuTemplatesDelete_ItemClicked
         With m.DropDownItems
-            .Add(My.Resources.coverPage).Name = "CoverPage" & LanFile & ".doc"
-            .Add(My.Resources.clientHeader).Name = "ClientHeader" & LanFile & ".doc"
+            .Add(My.Resources.coverPage).Name = "CoverPage" & languageSuffix & ".doc"
+            .Add(My.Resources.clientHeader).Name = "ClientHeader" & languageSuffix & ".doc"
             .Add("-")
             .Add(My.Resources.testLayout).Name = "Test.dot"
             .Add(My.Resources.questionLayout).Name = "Question.dot"
@@ -382,10 +383,10 @@ errHandler:
         End With
     End Sub
 
-    Private Sub Buttons_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit.MouseEnter, Buttonbuild.MouseEnter
+    Private Sub Buttons_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit.MouseEnter, ButtonBuild.MouseEnter
         sender.BackColor = Color.White
     End Sub
-    Private Sub Buttons_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit.MouseLeave, Buttonbuild.MouseLeave
+    Private Sub Buttons_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEdit.MouseLeave, ButtonBuild.MouseLeave
         sender.BackColor = Color.WhiteSmoke
     End Sub
 
@@ -402,7 +403,7 @@ errHandler:
     End Sub
 
     Private Sub Marker_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Marker0.DragLeave, Marker1.DragLeave, Marker9.DragLeave, Marker8.DragLeave, Marker7.DragLeave, Marker6.DragLeave, Marker5.DragLeave, Marker4.DragLeave, Marker3.DragLeave, Marker2.DragLeave
-        CType(sender, Label).BackColor = Color.WhiteSmoke
+        sender.BackColor = Color.WhiteSmoke
     End Sub
 
     Private Sub Marker_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Marker0.DragDrop, Marker1.DragDrop, Marker9.DragDrop, Marker8.DragDrop, Marker7.DragDrop, Marker6.DragDrop, Marker5.DragDrop, Marker4.DragDrop, Marker3.DragDrop, Marker2.DragDrop

@@ -63,7 +63,7 @@ Partial Public Class Template
     ''' <summary>
     ''' This is also a Label, so the keyboard cannot reach it and only a mouse click activates it.
     ''' </summary>
-    Friend WithEvents Buttonbuild As System.Windows.Forms.Label
+    Friend WithEvents ButtonBuild As System.Windows.Forms.Label
     Friend WithEvents PanelMain As System.Windows.Forms.Panel
     ''' <summary>
     ''' Section0 through Section9 are the ten text sections. Each number has matching TextN, MarkerN
