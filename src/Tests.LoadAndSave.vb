@@ -5,7 +5,7 @@ Partial Public Class Tests
 
     ' Loads test information into the form. If the Tag is nothing or negative it is a brand new test.
     ' Otherwise, the tag holds the number of the test
-    Private Sub Tests_Load( sender As Object ,  e As EventArgs ) Handles MyBase.Load
+    Private Sub Tests_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         ' A NEW test needs to be started
@@ -37,7 +37,7 @@ Partial Public Class Tests
             Text += " (#" + Tag.ToString + ")"
 
             Dim cmd = New SqlCeCommand("SELECT * FROM Prop WHERE Num = " + curTest.ToString, MainForm.conn)
-            Dim tmpThing As String
+            Dim formulaName As String
             Dim test As SqlCeDataReader = cmd.ExecuteReader
             ' The numeric ordinals below follow the Prop column order that the UPDATE in
             ' ButtonSave_Click writes: 4 Form, 5 Units, 6 Low, 7 High, 9 Formula0, 10 Formula1, 12
@@ -58,13 +58,13 @@ Partial Public Class Tests
             End If
             ' Formulae 
             If Not test.IsDBNull(9) Then
-                tmpThing = FormulaToName(test(9).ToString)
+                formulaName = FormulaToName(test(9).ToString)
                 ' Falls back to the raw stored formula when the converted text comes back empty.
-                Formula0.Text = CStr(IIf(tmpThing.Length = 0, test(9).ToString, tmpThing))
+                Formula0.Text = CStr(IIf(formulaName.Length = 0, test(9).ToString, formulaName))
             End If
             If Not test.IsDBNull(10) Then
-                tmpThing = FormulaToName(test(10).ToString)
-                Formula1.Text = CStr(IIf(tmpThing.Length = 0, test(10).ToString, tmpThing))
+                formulaName = FormulaToName(test(10).ToString)
+                Formula1.Text = CStr(IIf(formulaName.Length = 0, test(10).ToString, formulaName))
             End If
             ' Currently selected language
             With MainForm
@@ -72,13 +72,13 @@ Partial Public Class Tests
                 TextName.Text = test(.curLanguage).ToString
                 ' Column names are built from the language name, for example "English" + "Des"
                 ' gives EnglishDes, matching the columns in the save UPDATE.
-                TextDescription.Text = test(CStr(.curLanguage + "Des")).ToString
+                TextDescription.Text = test(.curLanguage + "Des").ToString
                 ' Set the norms name
-                Text0.Text = test(CStr(.curLanguage + "0")).ToString
-                Text1.Text = test(CStr(.curLanguage + "1")).ToString
-                Text2.Text = test(CStr(.curLanguage + "2")).ToString
-                Text3.Text = test(CStr(.curLanguage + "3")).ToString
-                Text4.Text = test(CStr(.curLanguage + "4")).ToString
+                Text0.Text = test(.curLanguage + "0").ToString
+                Text1.Text = test(.curLanguage + "1").ToString
+                Text2.Text = test(.curLanguage + "2").ToString
+                Text3.Text = test(.curLanguage + "3").ToString
+                Text4.Text = test(.curLanguage + "4").ToString
 
                 If Not test.IsDBNull(12) Then
                     ' The shared ratings reader is positioned by key. Column 1 plus the localized
@@ -125,7 +125,7 @@ Partial Public Class Tests
     End Sub
 
     ' Sets up the ratings menu, loads the norms of this test and sets the focus
-    Private Sub Tests_Shown( sender As Object ,  e As EventArgs ) Handles Me.Shown
+    Private Sub Tests_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         ' In case renamed (ie. main norm changed)
         AgeTabs.TabPages(0).Name = "0"
@@ -160,9 +160,9 @@ Partial Public Class Tests
     End Sub
 
     ' We are done, lets save this stuff...
-    Private Sub ButtonSave_Click( sender As Object ,  e As EventArgs ) Handles ButtonSave.Click
+    Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
 
-        Dim curCtl As String
+        Dim numFormula As String
         Dim titleStr As String
         Dim formulaStr0 = String.Empty
         Dim formulaStr1 = String.Empty
@@ -218,12 +218,12 @@ Partial Public Class Tests
                 End If
 
                 ' Translate the formulas to numeric codes as they are language independent
-                curCtl = FormulaToNum(formulaStr0)
-                If curCtl.Length > 0 Then formulaStr0 = curCtl
+                numFormula = FormulaToNum(formulaStr0)
+                If numFormula.Length > 0 Then formulaStr0 = numFormula
             End If
             If formulaStr1.Length > 0 Then
-                curCtl = FormulaToNum(formulaStr1)
-                If curCtl.Length > 0 Then formulaStr1 = curCtl
+                numFormula = FormulaToNum(formulaStr1)
+                If numFormula.Length > 0 Then formulaStr1 = numFormula
             End If
 
         End If
@@ -232,7 +232,7 @@ Partial Public Class Tests
         Dim cmd = MainForm.conn.CreateCommand
         With cmd
             ' Check for duplicate test names of the same UNITS 
-            .Parameters.Add( "@Units", SqlDbType.NVarChar, 100).Value = TextUnits.Text.Trim
+            .Parameters.Add("@Units", SqlDbType.NVarChar, 100).Value = TextUnits.Text.Trim
             .Parameters.Add("@TestName", SqlDbType.NVarChar, 100).Value = titleStr
             ' A name may repeat only with different units. The current test's own row is excluded
             ' so that re-saving it does not count as a duplicate.
@@ -304,7 +304,7 @@ Partial Public Class Tests
             .Parameters.Add("@Num", SqlDbType.SmallInt).Value = curTest
             .Parameters.Add("@Name", SqlDbType.NVarChar, 100).Value = titleStr
             ' Form is 3 for Yes/No, otherwise the decimal count; it is stored as TinyInt.
-            .Parameters.Add( "@Form", SqlDbType.TinyInt).Value = IIf(yesNo, 3, NumericUpDownDecimals.Value)
+            .Parameters.Add("@Form", SqlDbType.TinyInt).Value = IIf(yesNo, 3, NumericUpDownDecimals.Value)
             ' If form 3 (yes/no), clear units
             If yesNo Then
                 .Parameters.Add("@Units", SqlDbType.NVarChar, 20).Value = DBNull.Value
@@ -316,17 +316,17 @@ Partial Public Class Tests
             Else
                 ' CSng parses with the current culture; text that is not a number raises an error
                 ' that goes to the handler.
-                .Parameters.Add("@Low", SqlDbType.Real).Value = CType(CSng(TextLow.Text ), SqlTypes.SqlSingle)
+                .Parameters.Add("@Low", SqlDbType.Real).Value = CType(CSng(TextLow.Text), SqlTypes.SqlSingle)
             End If
             If TextHigh.Text.Length = 0 OrElse yesNo Then
                 .Parameters.Add("@High", SqlDbType.Real).Value = DBNull.Value
             Else
-                .Parameters.Add("@High", SqlDbType.Real).Value = CType(CSng(TextHigh.Text ), SqlTypes.SqlSingle)
+                .Parameters.Add("@High", SqlDbType.Real).Value = CType(CSng(TextHigh.Text), SqlTypes.SqlSingle)
             End If
             If formulaStr0.Length = 0 Then
-                .Parameters.Add( "@Formula0", SqlDbType.NVarChar, 250).Value = DBNull.Value
+                .Parameters.Add("@Formula0", SqlDbType.NVarChar, 250).Value = DBNull.Value
             Else
-                .Parameters.Add( "@Formula0", SqlDbType.NVarChar, 250).Value = formulaStr0
+                .Parameters.Add("@Formula0", SqlDbType.NVarChar, 250).Value = formulaStr0
             End If
             If formulaStr1.Length = 0 Then
                 .Parameters.Add("@Formula1", SqlDbType.NVarChar, 250).Value = DBNull.Value
@@ -336,19 +336,19 @@ Partial Public Class Tests
             ' A rating is saved only when its label has text; its Tag holds the rating key.
             Select Case R0Label.Text.Length
                 Case 0
-                    .Parameters.Add( "@R0", SqlDbType.TinyInt).Value = DBNull.Value
+                    .Parameters.Add("@R0", SqlDbType.TinyInt).Value = DBNull.Value
                 Case Else
                     .Parameters.Add("@R0", SqlDbType.TinyInt).Value = CByte(R0Label.Tag)
             End Select
             Select Case R1Label.Text.Length
                 Case 0
-                    .Parameters.Add( "@R1", SqlDbType.TinyInt).Value = DBNull.Value
+                    .Parameters.Add("@R1", SqlDbType.TinyInt).Value = DBNull.Value
                 Case Else
                     .Parameters.Add("@R1", SqlDbType.TinyInt).Value = CByte(R1Label.Tag)
             End Select
             Select Case R2Label.Text.Length
                 Case 0
-                    .Parameters.Add( "@R2", SqlDbType.TinyInt).Value = DBNull.Value
+                    .Parameters.Add("@R2", SqlDbType.TinyInt).Value = DBNull.Value
                 Case Else
                     .Parameters.Add("@R2", SqlDbType.TinyInt).Value = CByte(R2Label.Tag)
             End Select
@@ -360,24 +360,22 @@ Partial Public Class Tests
             End Select
             Select Case R4Label.Text.Length
                 Case 0
-                    .Parameters.Add( "@R4", SqlDbType.TinyInt).Value = DBNull.Value
+                    .Parameters.Add("@R4", SqlDbType.TinyInt).Value = DBNull.Value
                 Case Else
                     .Parameters.Add("@R4", SqlDbType.TinyInt).Value = CByte(R4Label.Tag)
             End Select
 
-            curCtl = MainForm.curLanguage
-
             ' The parameter names are built from the language name, so they match the UPDATE above
             ' only when curLanguage is "English" or "Language".
-            .Parameters.Add("@" + curCtl + "Des", SqlDbType.NVarChar, 1000).Value = formDes
+            .Parameters.Add("@" + MainForm.curLanguage + "Des", SqlDbType.NVarChar, 1000).Value = formDes
             For ii = 0 To 4
                 ' Set the norm name
                 titleStr = GroupBoxNorms.Controls("Text" + ii.ToString).Text.Trim
                 Select Case titleStr.Length
                     Case 0
-                        .Parameters.Add("@" + curCtl + ii.ToString, SqlDbType.NVarChar, 4000).Value = DBNull.Value
+                        .Parameters.Add("@" + MainForm.curLanguage + ii.ToString, SqlDbType.NVarChar, 4000).Value = DBNull.Value
                     Case Else
-                        .Parameters.Add("@" + curCtl + ii.ToString, SqlDbType.NVarChar, 4000).Value = titleStr
+                        .Parameters.Add("@" + MainForm.curLanguage + ii.ToString, SqlDbType.NVarChar, 4000).Value = titleStr
                 End Select
             Next
             .ExecuteNonQuery()
@@ -403,7 +401,7 @@ errorHandler:
     ' Replaces the test names in a formula (the text between square brackets) with their test numbers, as stored in the database.
     ' A bracketed name may carry its units after a space (e.g., "[HR BPM]"); then both the name and the units are checked.
     ' Bracketed text that names no test in the database is left as it is.
-    Private Function FormulaToNum( f As String ) As String
+    Private Function FormulaToNum(f As String) As String
 
         Dim cmd = MainForm.conn.CreateCommand
         Dim reader As SqlCeDataReader
@@ -412,8 +410,8 @@ errorHandler:
         Dim tmpFormula2() As String, tmpFormula3() As String, ii As Integer, tmpStr As String
 
         With cmd
-            .Parameters.Add( "@TestName", SqlDbType.NVarChar, 100)
-            .Parameters.Add( "@Units", SqlDbType.NVarChar, 30)
+            .Parameters.Add("@TestName", SqlDbType.NVarChar, 100)
+            .Parameters.Add("@Units", SqlDbType.NVarChar, 30)
 
             For ii = 1 To tmpFormula.Length - 1
                 ' Check the first part
@@ -429,8 +427,8 @@ errorHandler:
                     ' Check the last part
                     tmpFormula3 = Split(tmpFormula2(0), " ", , CompareMethod.Text)
                     tmpStr = Strings.Left(tmpFormula2(0), InStrRev(tmpFormula2(0), " ")).Trim
-                    .Parameters( 0).Value = tmpStr
-                    .Parameters( 1).Value = tmpFormula3(UBound(tmpFormula3))
+                    .Parameters(0).Value = tmpStr
+                    .Parameters(1).Value = tmpFormula3(UBound(tmpFormula3))
                     .CommandText = "SELECT Num FROM Prop WHERE " + MainForm.curLanguage + " = @TestName AND Units = @Units"
                     reader.Close()
                     reader = .ExecuteReader
@@ -445,7 +443,7 @@ errorHandler:
     ' Returns the Test names of a given formula designation (such that stored in the database as strings).
     ' Formula designations are test numbers in square brackets. If a test name is not unique, its units are added.
     ' Bracketed text that is not the number of a test is kept as it is.
-    Private Function FormulaToName( f As String ) As String
+    Private Function FormulaToName(f As String) As String
 
         Dim tmpFormula() As String, tmpFormula2() As String, ii As Integer, cmd = New SqlCeCommand("Prop", MainForm.conn), reader As SqlCeDataReader, newFormula As String
         With cmd
@@ -455,7 +453,7 @@ errorHandler:
             ' reused below for the text count query.
             reader = .ExecuteReader
             .CommandType = CommandType.Text
-            .Parameters.Add( "@TestName", SqlDbType.NVarChar, 100)
+            .Parameters.Add("@TestName", SqlDbType.NVarChar, 100)
             tmpFormula = Split(f, "[")
             newFormula = tmpFormula(0)
             For ii = 1 To tmpFormula.Length - 1
@@ -463,13 +461,13 @@ errorHandler:
                 ' Only bracket contents that read as a number are looked up; anything else is
                 ' copied back unchanged.
                 If IsNumeric(tmpFormula2(0)) Then
-                    If reader.Seek( DbSeekOptions.FirstEqual,  CInt(tmpFormula2(0))) Then
+                    If reader.Seek(DbSeekOptions.FirstEqual, CInt(tmpFormula2(0))) Then
                         reader.Read()
                         .CommandText = "SELECT Count(*) FROM Prop WHERE " + MainForm.curLanguage + " = @TestName"
                         .Parameters(0).Value = reader(MainForm.curLanguage)
                         ' A name used by more than one test gets its units appended. For example,
                         ' "[12]" becomes "[HR BPM]", which FormulaToNum can parse back.
-                        If CInt( .ExecuteScalar) > 1 Then
+                        If CInt(.ExecuteScalar) > 1 Then
                             newFormula = newFormula + "[" + reader(MainForm.curLanguage).ToString + Space(1) + reader(5).ToString + "]" + tmpFormula2(1)
                         Else
                             newFormula = newFormula + "[" + reader(MainForm.curLanguage).ToString + "]" + tmpFormula2(1)
@@ -490,11 +488,11 @@ errorHandler:
 
 
     ' Display functions menu
-    Private Sub ButtonFormulaFunction_Click( sender As Object ,  e As EventArgs ) Handles ButtonFormulaMaleFunction.Click, _
+    Private Sub ButtonFormulaFunction_Click(sender As Object, e As EventArgs) Handles ButtonFormulaMaleFunction.Click, _
                 ButtonFormulaFemaleFunction.Click
 
         ' Opens the menu at the cursor's screen position.
-        ContextMenuStripFunctions.Show( MousePosition)
+        ContextMenuStripFunctions.Show(MousePosition)
 
     End Sub
 

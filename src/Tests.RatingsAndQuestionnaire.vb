@@ -176,7 +176,7 @@ Partial Public Class Tests
                 If .rP.IsDBNull(4) Then
                     mi = Me.ContextMenuStripTests.Items.Add(.rP.Item(.curLanguage).ToString)
                 ElseIf Not mi Is Nothing Then
-                    cmd.Parameters(0).Value = CType(.rP.Item(.curLanguage).ToString, String)
+                    cmd.Parameters(0).Value = .rP.Item(.curLanguage).ToString
                     ' A test name used more than once gets column 5 appended so the entries can be
                     ' told apart.
                     If CType(cmd.ExecuteScalar(), Integer) > 1 Then
@@ -225,7 +225,7 @@ Partial Public Class Tests
                 .Columns(4).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .Columns(4).CellTemplate.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With
-            Dim QComboBuilder As New SqlCeCommandBuilder
+            Dim cmdBuildQ As New SqlCeCommandBuilder
             Me.qTable = New DataTable
             Me.qAdapter = New SqlCeDataAdapter("Q", MainForm.conn)
             With Me.qAdapter
@@ -234,10 +234,10 @@ Partial Public Class Tests
                 ' The range matches on the test key only, so every question and answer of this
                 ' test is loaded.
                 .SelectCommand.SetRange(DbRangeOptions.Match, New Object() {Me.curTest}, Nothing)
-                QComboBuilder.DataAdapter = Me.qAdapter
-                .DeleteCommand = QComboBuilder.GetDeleteCommand
-                .InsertCommand = QComboBuilder.GetInsertCommand
-                .UpdateCommand = QComboBuilder.GetUpdateCommand
+                cmdBuildQ.DataAdapter = Me.qAdapter
+                .DeleteCommand = cmdBuildQ.GetDeleteCommand
+                .InsertCommand = cmdBuildQ.GetInsertCommand
+                .UpdateCommand = cmdBuildQ.GetUpdateCommand
                 .Fill(Me.qTable)
             End With
 
