@@ -57,19 +57,19 @@ Public Class Composite
             If .ReadOnly Then
                 ' Clicking a header check sets every test below it, up to the next header, to the
                 ' header's new state.
-                Dim bool As Boolean = Not CType(.Cells(0).Value, Boolean)
+                Dim check As Boolean = Not CType(.Cells(0).Value, Boolean)
                 For Each row As DataGridViewRow In GridT.Rows
                     With row
                         ' The header's own row is included, so its check box flips too.
                         If .Index >= e.RowIndex Then  'lower rows than in readonly
                             If .ReadOnly AndAlso .Index > e.RowIndex Then Exit For 'exit when other ReadOnly row is reached
-                            .Cells(0).Value = bool
+                            .Cells(0).Value = check
                             If .ReadOnly Then
                                 Continue For
                             Else
                                 ' A checked test gets weight "1", and the female weight always
                                 ' copies the male one.
-                                .Cells(2).Value = IIf(bool, "1", String.Empty)
+                                .Cells(2).Value = IIf(check, "1", String.Empty)
                                 .Cells(3).Value = .Cells(2).Value
                             End If
                         End If
@@ -106,10 +106,10 @@ Public Class Composite
     Private Sub GridT_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles GridT.CellValidating
         If e.ColumnIndex < 2 Then Exit Sub 'exit
 
-        Dim newValue As DataGridViewCell = GridT.Item(e.ColumnIndex, e.RowIndex)
+        Dim cell As DataGridViewCell = GridT.Item(e.ColumnIndex, e.RowIndex)
 
         ' An empty weight is allowed. It clears the row's check in CellValidated.
-        If newValue.EditedFormattedValue.ToString.Length > 0 AndAlso Not IsNumeric(newValue.EditedFormattedValue) Then
+        If cell.EditedFormattedValue.ToString.Length > 0 AndAlso Not IsNumeric(cell.EditedFormattedValue) Then
             MsgBox(My.Resources.validNumber, MsgBoxStyle.Critical, My.Resources.invalidEntry)
             e.Cancel = True
         End If
@@ -118,21 +118,21 @@ Public Class Composite
     Private Sub Composite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Me.Tag must be set before the form loads. "AverageRatings" switches on the weight
         ' columns and the weight parsing.
-        Dim comm As Boolean = Me.Tag.ToString.Equals("AverageRatings") 'test is for average ratings
+        Dim isAverage As Boolean = Me.Tag.ToString.Equals("AverageRatings") 'test is for average ratings
         Dim testName As String, maleText As String, femaleText As String
 
         Dim command As New SqlCeCommand("Prop", MainForm.conn)
 
-        LabelFemaleWeight.Visible = comm
-        LabelMaleWeight.Visible = comm
-        LabelInfo.Visible = comm
-        GridT.Columns(2).Visible = comm
-        GridT.Columns(3).Visible = comm
+        LabelFemaleWeight.Visible = isAverage
+        LabelMaleWeight.Visible = isAverage
+        LabelInfo.Visible = isAverage
+        GridT.Columns(2).Visible = isAverage
+        GridT.Columns(3).Visible = isAverage
 
         GridT.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
         GridT.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-        Dim bool As Boolean
+        Dim afterHeader As Boolean
 
         With command
             ' Reading Prop through the "Position" index keeps each group header directly before
@@ -153,21 +153,21 @@ Public Class Composite
                 If reader.IsDBNull(4) Then 'test is group header
                     ' A header that directly follows another header replaces that header's name
                     ' instead of adding a row, so a group with no tests is not listed.
-                    If Not bool Then
+                    If Not afterHeader Then
                         GridT.Rows.Add(False, reader(MainForm.curLanguage).ToString, String.Empty, String.Empty)
                     End If
                     With GridT.Rows(GridT.RowCount - 1)
-                        If bool Then 'more tests of group
+                        If afterHeader Then 'more tests of group
                             .Cells(1).Value = reader(MainForm.curLanguage).ToString
                         Else 'new group found..
-                            bool = True
+                            afterHeader = True
                             .ReadOnly = True
                             .DefaultCellStyle.BackColor = Color.FromArgb(255, 220, 220, 220)
                         End If
                     End With
                 Else
                     'skip some objects when average calculation is true
-                    If comm AndAlso reader.IsDBNull(12) Then Continue While  'not enough data
+                    If isAverage AndAlso reader.IsDBNull(12) Then Continue While  'not enough data
                     ' A test whose first column equals the form's Tag is not offered as a part of
                     ' itself.
                     If reader(0).Equals(Me.Tag) Then Continue While 'skip current test
@@ -186,7 +186,7 @@ Public Class Composite
                     ' tag throws.
                     If LabelMaleWeight.Tag.ToString.Contains("[" & testName & "]") Then
                         maleText = "1" 'default value
-                        If comm Then 'test value of composite...
+                        If isAverage Then 'test value of composite...
                             Try
                                 ' The weight is the text after "*" up to the next comma or ")". Any parse
                                 ' failure leaves the default "1".
@@ -207,7 +207,7 @@ Public Class Composite
 
                     If LabelFemaleWeight.Tag.ToString.Contains("[" & testName & "]") Then
                         femaleText = "1" 'default value
-                        If comm Then 'test value of composite...
+                        If isAverage Then 'test value of composite...
                             Try
                                 Dim indexF As Integer = LabelFemaleWeight.Tag.ToString.IndexOf("[" & testName & "]")
                                 Dim indexE As Integer = LabelFemaleWeight.Tag.ToString.IndexOfAny(",)".ToCharArray, LabelFemaleWeight.Tag.ToString.IndexOf("]", indexF))
@@ -226,7 +226,7 @@ Public Class Composite
                     ' A test is shown checked when either weight is present.
                     GridT.Rows.Add((maleText.Length > 0 OrElse femaleText.Length > 0), testName, maleText, femaleText)
                     ' The next header row starts a new group.
-                    bool = False
+                    afterHeader = False
                 End If
             End While
             reader.Close()
@@ -243,8 +243,8 @@ Public Class Composite
     Private Sub GridT_ColumnWidthChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles GridT.ColumnWidthChanged
         ' Keeps the weight labels aligned with the weight columns when the name column width
         ' changes.
-        Dim temp As Integer = 49 + GridT.Columns(1).Width
-        LabelMaleWeight.Left = temp
-        LabelFemaleWeight.Left = temp + 50
+        Dim weightLeft As Integer = 49 + GridT.Columns(1).Width
+        LabelMaleWeight.Left = weightLeft
+        LabelFemaleWeight.Left = weightLeft + 50
     End Sub
 End Class

@@ -8,18 +8,18 @@ Public Class Exercises
     Dim xDir As String = MainForm.dataDir & "Exercises\"
 
     Private Sub Exercises_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim lang As String = My.Settings("x" & MainForm.curLanguage).ToString
+        Dim labelList As String = My.Settings("x" & MainForm.curLanguage).ToString
         Dim i As Integer
         Dim command As SqlCeCommand
         Dim chk As CheckBox
-        Dim exNum As Integer
+        Dim languageOffset As Integer
         Dim rs As SqlCeDataReader
         Dim muscles() As String
         Dim xLabels As String
         Dim delimiter As Char = vbCrLf
         Dim tokens() As String
 
-        tokens = lang.Split(delimiter)
+        tokens = labelList.Split(delimiter)
         For i = 0 To tokens.Length - 1
             ' The delimiter Char keeps only the first character of vbCrLf, so each token after the
             ' first starts with a line feed; Trim removes it.
@@ -36,11 +36,11 @@ Public Class Exercises
             ComboEquipment.SelectedIndex = -1
             ComboEquipment.Text = String.Empty
         Else
-            ' The English and Language columns sit side by side, so exNum = 1 moves each read to
-            ' the Language column (for example, item 1 becomes item 2). Columns are read by
+            ' The English and Language columns sit side by side, so languageOffset = 1 moves each read
+            ' to the Language column (for example, item 1 becomes item 2). Columns are read by
             ' position, so the table's column order must stay fixed.
             If MainForm.curLanguage.Equals("Language") Then
-                exNum = 1
+                languageOffset = 1
             End If
 
             With command
@@ -54,8 +54,8 @@ Public Class Exercises
             With rs
                 .Read()
                 Me.Text = String.Concat(Me.Text, " (", .Item(0).ToString, ")")
-                TextExerciseName.Text = .Item(1 + exNum).ToString
-                TextDescription.Text = .Item(3 + exNum).ToString
+                TextExerciseName.Text = .Item(1 + languageOffset).ToString
+                TextDescription.Text = .Item(3 + languageOffset).ToString
                 ' Muscles are stored as space-separated indices with a space on both ends, for
                 ' example " 0 3 11 ". Trim followed by Split gives {"0","3","11"}.
                 muscles = .Item(5).ToString.Trim.Split
@@ -63,7 +63,7 @@ Public Class Exercises
                 ' Difficulty and Modality are stored as combo indices, so the order of the combo
                 ' items decides what each stored number means.
                 ComboLevel.SelectedIndex = CInt(.Item(6))
-                ComboEquipment.Text = .Item(8 + exNum).ToString
+                ComboEquipment.Text = .Item(8 + languageOffset).ToString
                 ComboModality.SelectedIndex = CInt(.Item(10))
 
                 If My.Computer.FileSystem.FileExists(xDir & .Item(0).ToString) Then
@@ -248,8 +248,6 @@ Public Class Exercises
         Dim exerciseImported As Integer
         Dim name As String
         Dim exerciseNum As Integer
-        Dim xPath As String = MainForm.dataDir & "Exercises\"
-        Dim ex As Exception
 
         browser.Description = "Select the folder that contains the exercises images to import."
         browser.ShowDialog(Me)
@@ -270,10 +268,10 @@ Public Class Exercises
                     Try
                         ' The file is copied before the insert runs. If the copy throws, that file
                         ' gets no row.
-                        My.Computer.FileSystem.CopyFile(filePath, xPath & exerciseNum)
+                        My.Computer.FileSystem.CopyFile(filePath, xDir & exerciseNum)
                         .ExecuteNonQuery()
                         exerciseImported += 1
-                    Catch ex
+                    Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Exercises")
                     End Try
                 Next

@@ -5,8 +5,8 @@ Public Class Ratings
     Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
         Dim commande As SqlCeCommand
         commande = MainForm.conn.CreateCommand()
-        Dim englishQ As Boolean
-        englishQ = MainForm.curLanguage.Equals("Language")
+        Dim otherLanguage As Boolean
+        otherLanguage = MainForm.curLanguage.Equals("Language")
 
         For Each ligne As DataGridViewRow In GridT.Rows
             If ligne.Visible = False AndAlso ligne.Cells(0).Value.ToString.Length = 0 Then
@@ -32,7 +32,7 @@ Public Class Ratings
             Else 'update
                 ' curLanguage names the text column read in Ratings_Load, so the edited text goes
                 ' back to the column the grid showed.
-                If englishQ = True Then
+                If otherLanguage = True Then
                     commande.CommandText = "UPDATE Ratings SET " +
                                     "RatingNum = @RatingNum, " +
                                     "Language = @Text " +
@@ -55,7 +55,7 @@ Public Class Ratings
         Me.Close()
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
+    Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
 
         Me.Close()
     End Sub
@@ -86,7 +86,7 @@ Public Class Ratings
         ' An empty ID marks the row as new for the save. The rating is the string "0" to match the
         ' combo items.
         tab = New String() {String.Empty, _
-                            CType(0, String), _
+                            "0", _
                             My.Resources.newRating}
         With GridT
             .Rows.Add(CType(tab, Object()))

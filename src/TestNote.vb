@@ -7,7 +7,7 @@ Public Class TestNote
     ''' </summary>
     Dim num As Integer = CInt(MainForm.rP(0))
 
-    Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ButtonSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _
     ButtonSave.Click
         Dim note As String = TextNote.Text.Trim
         With MainForm

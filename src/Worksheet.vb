@@ -2,9 +2,9 @@ Public Class Worksheet
     Dim w As Object
     Dim mainDoc As Object
     Private Sub ButtonBuild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuild.Click
-        Dim localTitle As String = MainForm.CleanTitle(TextName.Text.Trim)
+        Dim title As String = MainForm.CleanTitle(TextName.Text.Trim)
         ' TextName_TextChanged resets the yellow highlight.
-        If (localTitle.Length = 0) Then
+        If (title.Length = 0) Then
             TextName.BackColor = Color.Yellow
             TextName.Focus()
             Exit Sub
@@ -12,7 +12,7 @@ Public Class Worksheet
 
         Try
             ' No separator is added after dataDir, so dataDir must end with one.
-            Dim docName As String = My.Computer.FileSystem.CombinePath(MainForm.dataDir & "Template/Program", localTitle & ".dot")
+            Dim docName As String = My.Computer.FileSystem.CombinePath(MainForm.dataDir & "Template/Program", title & ".dot")
             Dim templateName As String
             If (RadioRowStyleEmbed.Checked) Then
                 templateName = "WorksheetRow.dot"
@@ -30,13 +30,13 @@ Public Class Worksheet
             End If
             Dim tables As Object = mainDoc.Tables
             Dim ImageWidth As Single
-            Dim ImageOffset As Single
+            Dim extraWidth As Single
             ' Index 0 moves 50% and index 1 moves 25% of the column 3 width into column 5, so the
             ' table width stays the same. Index 2 leaves the widths alone. Column style disables
             ' the combo, so its widths are never shifted here.
             If (ComboImageSize.Enabled AndAlso ComboImageSize.SelectedIndex <> 2) Then
-                Dim localWidth As Integer = CInt(IIf(ComboImageSize.SelectedIndex = 0, 50, 25))
-                ImageWidth = CSng(tables.Item(2).Columns.Item(3).Width * (localWidth / 100))
+                Dim percent As Integer = CInt(IIf(ComboImageSize.SelectedIndex = 0, 50, 25))
+                ImageWidth = CSng(tables.Item(2).Columns.Item(3).Width * (percent / 100))
                 tables.Item(2).Columns.Item(3).Width = tables.Item(2).Columns.Item(3).Width - ImageWidth
                 tables.Item(2).Columns.Item(5).Width = tables.Item(2).Columns.Item(5).Width + ImageWidth
                 If (Not RadioRowStyleEmbed.Checked) Then
@@ -51,7 +51,7 @@ Public Class Worksheet
                 ' with 5 columns and a column 2 width of 60, each column gets 60 * 2 / 5 = 24, and
                 ' 5 * 24 = 120 is the width of the two removed columns when all data columns share
                 ' one width.
-                ImageOffset = CSng(tables.Item(2).Columns.Item(2).Width * (7 - NumericCols.Value) / NumericCols.Value)
+                extraWidth = CSng(tables.Item(2).Columns.Item(2).Width * (7 - NumericCols.Value) / NumericCols.Value)
                 ' Runs from the right so that deleting column i + 2 never shifts the columns still
                 ' to be deleted. With 7 columns nothing is deleted. Row 1 grows by a factor of 1.2
                 ' for each deletion, so two deletions give 1.44.
@@ -59,8 +59,8 @@ Public Class Worksheet
                     tables.Item(2).Columns.Item(i + 2).Delete()
                     tables.Item(2).Rows.Item(1).Height = tables.Item(2).Rows.Item(1).Height * 1.2
                 Next
-                For LCnt As Integer = 2 To NumericCols.Value + 1
-                    tables.Item(2).Columns.Item(LCnt).Width = tables.Item(2).Columns.Item(LCnt).Width + ImageOffset
+                For col As Integer = 2 To NumericCols.Value + 1
+                    tables.Item(2).Columns.Item(col).Width = tables.Item(2).Columns.Item(col).Width + extraWidth
                 Next
             End If
 
@@ -150,7 +150,7 @@ Public Class Worksheet
         Next
     End Sub
     Private Function OpenWord(ByRef doc As String, ByRef title As String) As Boolean
-        Dim subError, started As Boolean
+        Dim failed, started As Boolean
         Try
             ' GetObject throws when Word is not running, which falls through to CreateObject. Open
             ' documents named as title's file are closed with their changes saved.
@@ -168,7 +168,7 @@ Public Class Worksheet
                 started = True
             Catch ex As Exception
                 MsgBox(My.Resources.msWordRequired, vbCritical)
-                subError = True
+                failed = True
                 GoTo done
             End Try
         End Try
@@ -186,10 +186,10 @@ Public Class Worksheet
             'Destroy the object to release ram 
             w = Nothing
             MsgBox(ex.Message, vbCritical)
-            subError = True
+            failed = True
         End Try
 done:
-        Return subError
+        Return failed
     End Function
 
     Private Sub Worksheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
