@@ -36,8 +36,8 @@ Public Class Exercises
             ComboEquipment.SelectedIndex = -1
             ComboEquipment.Text = String.Empty
         Else
-            ' The English and Language columns sit side by side, so languageOffset = 1 moves each read
-            ' to the Language column (for example, item 1 becomes item 2). Columns are read by
+            ' The English and Language columns sit side by side, so languageOffset = 1 moves each
+            ' read to the Language column (for example, item 1 becomes item 2). Columns are read by
             ' position, so the table's column order must stay fixed.
             If MainForm.curLanguage.Equals("Language") Then
                 languageOffset = 1

@@ -11,11 +11,11 @@ Public Class GridTest
             Return MyBase.ProcessCmdKey(msg, keyData)
         End If
 
-        Dim iCurrentRow As Integer = CurrentRow.Index, dy As Integer = 1, iCresult As Integer = 1
-        ' iCresult is the column that gets focus; with column 1 hidden it is 3, which also lets
+        Dim iCurrentRow As Integer = CurrentRow.Index, dy As Integer = 1, resultColumn As Integer = 1
+        ' resultColumn is the column that gets focus; with column 1 hidden it is 3, which also lets
         ' every key reach the grid further down.
         If Not Columns(1).Visible Then 'Spec, i.e "<= 1000"
-            iCresult = 3
+            resultColumn = 3
         End If
 
         If keyData = Keys.Tab OrElse _
@@ -54,7 +54,7 @@ Public Class GridTest
                     Exit Do
                 End If
             Loop
-            CurrentCell = Me(iCresult, iCurrentRow)
+            CurrentCell = Me(resultColumn, iCurrentRow)
             If My.Forms.MainForm.PanelQ.Visible Then _
             My.Forms.MainForm.PanelQ.Controls("Text0").Focus()
 
@@ -68,7 +68,7 @@ Public Class GridTest
             '' and Shift+arrow to edit text
             Return MyBase.ProcessCmdKey(msg, keyData)
 
-        ElseIf iCresult = 3 OrElse _
+        ElseIf resultColumn = 3 OrElse _
         Char.IsControl(ChrW(&HFFFF And keyData)) = False AndAlso _
          iCurrentRow < 2 _
         Then 'Normal Spec Cell,      The first 2 cell,
@@ -76,12 +76,12 @@ Public Class GridTest
         ElseIf My.Forms.MainForm.rP(4) = 3 Then 'Result + button
             ' Cells(2) must hold two choices split by "/"; a letter key picks the choice starting
             ' with it, otherwise the key is swallowed.
-            Dim ss As String() = CurrentRow.Cells(2).Value.Split("/")
+            Dim choices As String() = CurrentRow.Cells(2).Value.Split("/")
             Dim mKey As String = keyData.ToString.ToLower
-            If mKey = ss(0).Substring(0, 1).ToLower Then
-                EditingControl.Text = ss(0)
-            ElseIf mKey = ss(1).Substring(0, 1).ToLower Then
-                EditingControl.Text = ss(1)
+            If mKey = choices(0).Substring(0, 1).ToLower Then
+                EditingControl.Text = choices(0)
+            ElseIf mKey = choices(1).Substring(0, 1).ToLower Then
+                EditingControl.Text = choices(1)
             Else
                 'ding by returning 1
             End If

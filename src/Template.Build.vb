@@ -156,8 +156,7 @@ Partial Public Class Template
                         .Paragraphs.Last.Range.InsertFile(startupDir & name & ".doc")
 
                         ' The inserted table is always the last table in the document.
-                        CellsCount = .Tables.Count
-                        curTable = .Tables.Item(CellsCount)
+                        curTable = .Tables.Item(.Tables.Count)
                     End With
 
                     name = String.Empty
@@ -215,8 +214,7 @@ Partial Public Class Template
                         .Find.ClearFormatting()
                         .InsertParagraphAfter()
                         .Paragraphs.Last.Range.InsertFile(templateDir & "\" & name & ".dot")
-                        CellsCount = .Tables.Count
-                        curTable = .Tables.Item(CellsCount)
+                        curTable = .Tables.Item(.Tables.Count)
                     End With
 
                     curTable.Range.Find.Execute("name", , , , , , , , , MainForm.rP.Item(curLanguage).ToString, 2)

@@ -42,14 +42,12 @@ Partial Public Class Template
             Exit Sub
         End If
 
-        Dim idx As Integer
         With mainDoc.Range
             .Paragraphs.Last.Range.InsertFile(templateDir & "CHDRisk" & LanguageLetter & ".doc")
             .Find.ClearFormatting()
 
             ' The inserted file's table is taken to be the last table in the document.
-            idx = .Tables.Count
-            curTable = .Tables.Item(idx)
+            curTable = .Tables.Item(.Tables.Count)
         End With
 
         'Create a bookmark around the CHD Risk table
