@@ -17,7 +17,7 @@ Partial Public Class Template
         If e.ClickedItem.Name.Length = 0 Then Exit Sub
         Call If(e.ClickedItem.OwnerItem, e.ClickedItem).Owner.Dispose() ' the whole Build menu, also from Append
 
-        Dim CellsCount, UnitsInd, DescriptionInd, ZeroInd, n1Ind, slot, num, wordIndex As Integer
+        Dim CellsCount, InterpretationInd, DescriptionInd, ZeroInd, n1Ind, slot, num, wordIndex As Integer
         Dim language As String
         Dim ctrl As Control
         Dim trPosition As Single
@@ -77,7 +77,7 @@ Partial Public Class Template
                     DescriptionInd = row.Index
 
                 ElseIf .Contains("~interpretation") Then
-                    UnitsInd = row.Index
+                    InterpretationInd = row.Index
 
                 ElseIf .Contains(" 0") Then
                     ZeroInd = row.Index
@@ -225,10 +225,10 @@ Partial Public Class Template
                         If MainForm.rP.Item(curLanguage & "Des").ToString.Length > 0 Then curTable.Cell(DescriptionInd, 2).Range.Text = MainForm.rP.Item(curLanguage & "Des")
 
                         ' Flags mark template rows to drop when the test has no description, no
-                        ' units text or no ratings. The zero row and the three rows ending at n1
+                        ' interpretation text or no ratings. The zero row and the three rows ending at n1
                         ' go together.
                         dropRow(DescriptionInd) = (MainForm.rP.Item(curLanguage & "Des").ToString.Length = 0)
-                        dropRow(UnitsInd) = (MainForm.rP.Item(curLanguage & "0").ToString.Length = 0)
+                        dropRow(InterpretationInd) = (MainForm.rP.Item(curLanguage & "0").ToString.Length = 0)
                         dropRow(ZeroInd) = MainForm.rP.IsDBNull(12)
                         dropRow(n1Ind) = dropRow(ZeroInd)
                         dropRow(n1Ind - 1) = dropRow(ZeroInd)
